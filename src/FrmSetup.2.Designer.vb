@@ -1,0 +1,4 @@
+Partial Class FrmSetup
+    Inherits System.Windows.Forms.Form
+
+End Class
