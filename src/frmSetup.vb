@@ -508,7 +508,7 @@ Partial Public Class FrmSetup
     ''' </summary>
     Private Sub txtTitle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.TextChanged
         If Len(txtTitle.Text) > 8 Then
-            txtTitle.Text = Left(txtTitle.Text, 8)
+            txtTitle.Text = Strings.Left(txtTitle.Text, 8)
         End If
     End Sub
 
@@ -518,79 +518,79 @@ Partial Public Class FrmSetup
     ''' </summary>
     Private Sub txtKouNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKouNo.TextChanged
         If Len(txtKouNo.Text) > 5 Then
-            txtKouNo.Text = Left(txtKouNo.Text, 5)
+            txtKouNo.Text = Strings.Left(txtKouNo.Text, 5)
         End If
     End Sub
 
     Private Sub txtNendo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNendo.TextChanged
         If Len(txtNendo.Text) > 2 Then
-            txtNendo.Text = Left(txtNendo.Text, 2)
+            txtNendo.Text = Strings.Left(txtNendo.Text, 2)
         End If
     End Sub
 
     Private Sub txtKou_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKou.TextChanged
         If Len(txtKou.Text) > 1 Then
-            txtKou.Text = Left(txtKou.Text, 1)
+            txtKou.Text = Strings.Left(txtKou.Text, 1)
         End If
     End Sub
 
     Private Sub txtDai_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDai.TextChanged
         If Len(txtDai.Text) > 1 Then
-            txtDai.Text = Left(txtDai.Text, 1)
+            txtDai.Text = Strings.Left(txtDai.Text, 1)
         End If
     End Sub
 
     Private Sub txtGou_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGou.TextChanged
         If Len(txtGou.Text) > 1 Then
-            txtGou.Text = Left(txtGou.Text, 1)
+            txtGou.Text = Strings.Left(txtGou.Text, 1)
         End If
     End Sub
 
     Private Sub txtKouName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKouName.TextChanged
         If Len(txtKouName.Text) > 5 Then
-            txtKouName.Text = Left(txtKouName.Text, 5)
+            txtKouName.Text = Strings.Left(txtKouName.Text, 5)
         End If
     End Sub
 
     Private Sub txtKouKasyo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKouKasyo.TextChanged
         If Len(txtKouKasyo.Text) > 5 Then
-            txtKouKasyo.Text = Left(txtKouKasyo.Text, 5)
+            txtKouKasyo.Text = Strings.Left(txtKouKasyo.Text, 5)
         End If
     End Sub
 
     Private Sub txtKouAdd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKouAdd.TextChanged
         If Len(txtKouAdd.Text) > 5 Then
-            txtKouAdd.Text = Left(txtKouAdd.Text, 5)
+            txtKouAdd.Text = Strings.Left(txtKouAdd.Text, 5)
         End If
     End Sub
 
     Private Sub txtKouki_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKouki.TextChanged
         If Len(txtKouki.Text) > 5 Then
-            txtKouki.Text = Left(txtKouki.Text, 5)
+            txtKouki.Text = Strings.Left(txtKouki.Text, 5)
         End If
     End Sub
 
     Private Sub txtChaku_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtChaku.TextChanged
         If Len(txtChaku.Text) > 5 Then
-            txtChaku.Text = Left(txtChaku.Text, 5)
+            txtChaku.Text = Strings.Left(txtChaku.Text, 5)
         End If
     End Sub
 
     Private Sub txtShun_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtShun.TextChanged
         If Len(txtShun.Text) > 5 Then
-            txtShun.Text = Left(txtShun.Text, 5)
+            txtShun.Text = Strings.Left(txtShun.Text, 5)
         End If
     End Sub
 
     Private Sub txtSekou_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSekou.TextChanged
         If Len(txtSekou.Text) > 5 Then
-            txtSekou.Text = Left(txtSekou.Text, 5)
+            txtSekou.Text = Strings.Left(txtSekou.Text, 5)
         End If
     End Sub
 
     Private Sub txtNengou_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNengou.TextChanged
         If Len(txtNengou.Text) > 2 Then
-            txtNengou.Text = Left(txtNengou.Text, 2)
+            txtNengou.Text = Strings.Left(txtNengou.Text, 2)
         End If
     End Sub
 
