@@ -465,7 +465,7 @@ Partial Public Class FrmMain
     ''' path is kept in Dragpath.
     ''' </summary>
     Private Sub LstFile_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles LstFile.ItemDrag
-        Dragpath = TxtFilePath.Text + "\" + LstFile.FocusedItem.Text
+        Dragpath = TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & LstFile.FocusedItem.Text
         LstFile.DoDragDrop(Dragpath, DragDropEffects.Copy Or DragDropEffects.Move Or DragDropEffects.Scroll)
 
     End Sub

@@ -176,7 +176,7 @@ Partial Public Class FrmMain
                     LstFile.Items.Add(LstFile22)
                     ' In list view no thumbnails are built, which makes the listing much faster.
                     If RdoImageN.Checked = False Then
-                        sourceBMP = New Bitmap(TxtFilePath.Text & "\" & FileSystemInfo2.Name)
+                        sourceBMP = New Bitmap(TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & FileSystemInfo2.Name)
                         ' Thumbnails are always built at 200x150, the largest view size, whatever
                         ' size the radio buttons chose.
                         destBMP = New Bitmap(sourceBMP, New Size(200, 150))

@@ -184,7 +184,7 @@ Partial Public Class FrmMain
     Private Sub PhotoPreview1()
         ' Builds the path from the folder box and the focused list item, so LstFile must have a
         ' focused item.
-        PreviewPath = TxtFilePath.Text & "\" & LstFile.FocusedItem.Text
+        PreviewPath = TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & LstFile.FocusedItem.Text
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
@@ -195,13 +195,13 @@ Partial Public Class FrmMain
 
         ' The overwrite prompt appears only when the slot already holds a different file. Picking
         ' the same file again goes straight through.
-        If Not FilePath(btn_No, Page) = "" And Not FilePath(btn_No, Page) = TxtFilePath.Text & "\" & LstFile.FocusedItem.Text Then
+        If Not FilePath(btn_No, Page) = "" And Not FilePath(btn_No, Page) = TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & LstFile.FocusedItem.Text Then
             Activate()
             tmp = MsgBox("読み込み済みのイメージを上書きしてもよろしいですか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation, "イメージ " & (btn_No + 1) & " 上書き確認")
             If tmp = MsgBoxResult.No Then Exit Sub
         End If
 
-        FilePath(btn_No, Page) = TxtFilePath.Text & "\" & LstFile.FocusedItem.Text
+        FilePath(btn_No, Page) = TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & LstFile.FocusedItem.Text
 
         Imgred()
         ' A newly picked photo starts unrotated.

@@ -201,11 +201,11 @@ Loop1:
                     If Temp <> "" Then
                         ' A relative entry is resolved against the folder of the base file.
                         ' LocalPath and UrlDecode turn the URI back into a file path, and "/"
-                        ' becomes "\". An empty line means an empty slot.
+                        ' becomes the path separator. An empty line means an empty slot.
                         myuri2 = New System.Uri(myuri1, Temp)
                         FilePath(I, J) = myuri2.LocalPath
                         FilePath(I, J) = System.Web.HttpUtility.UrlDecode(FilePath(I, J))
-                        FilePath(I, J) = FilePath(I, J).Replace("/", "\")
+                        FilePath(I, J) = FilePath(I, J).Replace("/", System.IO.Path.DirectorySeparatorChar)
                     Else
                         FilePath(I, J) = ""
                     End If
@@ -326,7 +326,7 @@ Loop2:
                             myuri2 = New System.Uri(myuri1, Temp)
                             MamePath(I, J) = myuri2.LocalPath
                             MamePath(I, J) = System.Web.HttpUtility.UrlDecode(MamePath(I, J))
-                            MamePath(I, J) = MamePath(I, J).Replace("/", "\")
+                            MamePath(I, J) = MamePath(I, J).Replace("/", System.IO.Path.DirectorySeparatorChar)
                         Else
                             MamePath(I, J) = ""
                         End If
@@ -408,15 +408,15 @@ Loop2:
 
             myuri1 = New System.Uri(PathName)
             ' This is the first photo path of page 1, now resolved against the file's current
-            ' location instead of the saved one. FindPath becomes its folder with a trailing "\".
+            ' location instead of the saved one. FindPath becomes its folder with a trailing separator.
             ' It keeps its previous value when that slot is empty.
             Temp = LineInput(FileNo)
             If Temp <> "" Then
                 myuri2 = New System.Uri(myuri1, Temp)
                 FindPath = myuri2.LocalPath
                 FindPath = System.Web.HttpUtility.UrlDecode(FindPath)
-                FindPath = FindPath.Replace("/", "\")
-                FindPath = System.IO.Path.GetDirectoryName(FindPath) & "\"
+                FindPath = FindPath.Replace("/", System.IO.Path.DirectorySeparatorChar)
+                FindPath = System.IO.Path.GetDirectoryName(FindPath) & System.IO.Path.DirectorySeparatorChar
             End If
 
             FileClose(CInt(FileNo))

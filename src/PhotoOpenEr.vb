@@ -64,15 +64,15 @@ Public Class PhotoOpenEr
             If FolderBrowserDialog1.ShowDialog <> DialogResult.Cancel Then
                 Me.Refresh()
                 Dim tmpPath As String
-                tmpPath = FolderBrowserDialog1.SelectedPath & "\" & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
+                tmpPath = FolderBrowserDialog1.SelectedPath & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
                 If File.Exists(tmpPath) = True Then
                     ' Matches only when a size is recorded and equals the file length formatted
                     ' "0,0". For example, 1234567 bytes gives "1,234,567" under a comma-grouping
                     ' culture. An empty FileSize always falls through to the confirmation prompt.
                     If (FileSize(Btn_No, Page) <> "") And (FileSize(Btn_No, Page) = Format(FileLen(tmpPath), "0,0")) Then
-                        ' FindPath keeps a trailing backslash so the file name can be appended
+                        ' FindPath keeps a trailing path separator so the file name can be appended
                         ' directly.
-                        FindPath = FolderBrowserDialog1.SelectedPath & "\"
+                        FindPath = FolderBrowserDialog1.SelectedPath & System.IO.Path.DirectorySeparatorChar
                         FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
                         ' The Bitmap loaded from the file is disposed right after the 280x208 copy
                         ' is made, so the photo file is not left open.
@@ -85,7 +85,7 @@ Public Class PhotoOpenEr
 
                     Else
                         If MsgBox("同名のファイルが見つかりましたが、ファイルサイズ情報がないか、サイズが異なる為" & vbCr & "目的のファイルではない可能性があります。" & vbCr & vbCr & "読み込みを継続しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "読み込み確認") = MsgBoxResult.Yes Then
-                            FindPath = FolderBrowserDialog1.SelectedPath & "\"
+                            FindPath = FolderBrowserDialog1.SelectedPath & System.IO.Path.DirectorySeparatorChar
                             FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
                             Dim tmppic As New Bitmap(FilePath(Btn_No, Page))
                             tmpImg(Btn_No) = New Bitmap(tmppic, 280, 208)
@@ -192,7 +192,7 @@ Public Class PhotoOpenEr
             ' The first hit whose size matches wins, and the search stops there without asking the
             ' user.
             If (FileSize(Btn_No, Page) <> "") And (FileSize(Btn_No, Page) = Format(FileLen(ExistCheck), "0,0")) Then
-                FindPath = System.IO.Path.GetDirectoryName(ExistCheck) & "\"
+                FindPath = System.IO.Path.GetDirectoryName(ExistCheck) & System.IO.Path.DirectorySeparatorChar
                 FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
                 Dim tmppic As New Bitmap(FilePath(Btn_No, Page))
                 tmpImg(Btn_No) = New Bitmap(tmppic, 280, 208)
@@ -230,7 +230,7 @@ Public Class PhotoOpenEr
             ' it is loaded.
             ExistCheck = CStr(PathListBox.Items(0))
             If MsgBox("同名のファイルが見つかりましたが、ファイルサイズ情報がないか、サイズが異なる為" & vbCr & "目的のファイルではない可能性があります。" & vbCr & vbCr & "読み込みを継続しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "読み込み確認") = MsgBoxResult.Yes Then
-                FindPath = System.IO.Path.GetDirectoryName(ExistCheck) & "\"
+                FindPath = System.IO.Path.GetDirectoryName(ExistCheck) & System.IO.Path.DirectorySeparatorChar
                 FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
                 Dim tmppic As New Bitmap(FilePath(Btn_No, Page))
                 tmpImg(Btn_No) = New Bitmap(tmppic, 280, 208)

@@ -79,7 +79,7 @@ Public Class PhotoOpenEr2
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         'クリックしたら修正を確定する
-        FindPath = System.IO.Path.GetDirectoryName(FindFilepath(Count - 1)) & "\"
+        FindPath = System.IO.Path.GetDirectoryName(FindFilepath(Count - 1)) & System.IO.Path.DirectorySeparatorChar
         '次回、画像を参照しない用にする
         FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
         ' The file is opened only to make a 280 x 208 copy, the size of PctPhoto1; disposing the
