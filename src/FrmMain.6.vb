@@ -180,9 +180,10 @@ Partial Public Class FrmMain
                         ' Thumbnails are always built at 200x150, the largest view size, whatever
                         ' size the radio buttons chose.
                         destBMP = New Bitmap(sourceBMP, New Size(200, 150))
+                        ' The ImageList may draw from the bitmap it was given later on, so destBMP
+                        ' is not disposed here; Images.Clear releases it at the next listing.
                         ImgView.Images.Add(destBMP)
                         sourceBMP.Dispose()
-                        destBMP.Dispose()
                         ' For example, 3 of 12 files done shows "25% ( 3 / 12 )".
                         Bar.Panels(0).Text = "一覧作成中．．．   " & VB.Int(LstFile.Items.Count / MJI * 100) & "%　( " & LstFile.Items.Count & " / " & MJI & " )　　【ESC】キーで中断できます。"
                     End If

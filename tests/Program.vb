@@ -18,7 +18,8 @@ Module Program
                     Console.WriteLine("FAIL " & i.TestDisplayName & ": " & i.ExceptionMessage & vbLf & i.ExceptionStackTrace)
                 End Sub
             runner.OnExecutionComplete = Sub(i) Done.Set()
-            runner.Start(parallel:=False)
+            ' TEST_CLASS runs one class alone; an argument would reach the program as its command line.
+            runner.Start(typeName:=Environment.GetEnvironmentVariable("TEST_CLASS"), parallel:=False)
             Done.WaitOne()
             While runner.Status <> AssemblyRunnerStatus.Idle
                 Threading.Thread.Sleep(100)

@@ -15,6 +15,8 @@ Friend Module Ui
     Private Busy As Boolean
     Private FirstNotice As String
     Private ReadOnly Opened As New List(Of Form)
+    Private Unexpected As Form
+    Private UnexpectedSince As Date
 
     ''' <summary>Caption and text of every dialog answered, in order; the splash shows as its type name.</summary>
     Public ReadOnly Seen As New List(Of String)
@@ -67,7 +69,17 @@ Friend Module Ui
                 Idle = Nothing
                 a()
             End If
-        ElseIf Pending.Count > 0 Then
+        ElseIf Pending.Count = 0 Then
+            ' A dialog that no answer waits for is closed after a while, so a broken job fails
+            ' instead of waiting for ever.
+            If Unexpected IsNot dialogs.Last() Then
+                Unexpected = dialogs.Last()
+                UnexpectedSince = Now
+            ElseIf (Now - UnexpectedSince).TotalSeconds > 3 Then
+                Seen.Add("unexpected: " & Unexpected.Text & "|" & MessageText(Unexpected))
+                Unexpected.Close()
+            End If
+        Else
             Dim top = dialogs.Last()
             Dim answer = Pending.Dequeue()
             Seen.Add(top.Text & "|" & MessageText(top))

@@ -1,0 +1,118 @@
+''' <summary>Jobs 2, 3, 4 and 26: a new album, saving and opening, and a missing photo.</summary>
+Public Class AlbumTests
+
+    <Fact>
+    Public Sub NewAlbumAnsweredNoClearsEverything()
+        Dim dir = Ui.TempDir()
+        Ui.Photo(dir, "a.jpg")
+        Dim f = Ui.Start()
+        Ui.List(f, dir)
+        Ui.Put(f, 0, "a.jpg")
+        f.BtnNext.PerformClick()
+        MdlMain.D_CoName = "山田建設"
+        f.TxtCoName.Text = "別の会社"
+        Ui.Expect(Ui.Press(DialogResult.No))
+        Dim n = Ui.Seen.Count
+        f.MenuItem5.PerformClick()
+
+        Assert.Contains("変更を保存しますか？", Ui.Seen(n))
+        Assert.Equal(1, MdlMain.MaxPage)
+        Assert.Equal(1, MdlMain.Page)
+        Assert.Equal("", MdlMain.FilePath(0, 1))
+        Assert.Null(f.PctPhoto1.Image)
+        Assert.EndsWith(" - （無題）", f.Text)
+        Assert.Equal("山田建設", f.TxtCoName.Text)
+        Ui.Done(f)
+    End Sub
+
+    <Fact>
+    Public Sub SavedAlbumKeepsRelativePathsAndOpensAgain()
+        Dim root = Ui.TempDir()
+        Dim img = Path.Combine(root, "img")
+        Directory.CreateDirectory(img)
+        Ui.Photo(img, "p1.jpg")
+        Ui.Photo(img, "p2.jpg", 300, 400)
+        Dim album = Path.Combine(root, "現場.wpf")
+        Dim f = Ui.Start()
+        Ui.List(f, img)
+        Ui.Put(f, 0, "p1.jpg")
+        f.txtPhotoTitle1.Text = "基礎配筋"
+        Ui.Expect(Sub(d)
+                      Ui.Find(Of TextBox)(d, "TxtWord").Text = "配筋検査" & vbCrLf & "かぶり厚さ確認"
+                      Ui.Press("OK")(d)
+                  End Sub)
+        f.BtnText1.PerformClick()
+        f.BtnNext.PerformClick()
+        Ui.Put(f, 1, "p2.jpg")
+        f.TxtTitle.Text = "新築工事"
+        Ui.Expect(Ui.ChooseFile(album))
+        f.MenuItem9.PerformClick()
+
+        Assert.Equal(album, MdlMain.PathName)
+        Assert.DoesNotContain("*", f.Text)
+        Dim lines = File.ReadAllLines(album)
+        Assert.Equal("ファイルチェック：wpf3", lines(0))
+        Assert.Equal("img/p1.jpg", lines(17))
+        Assert.Equal("img/p2.jpg", lines(21))
+
+        f.MenuItem5.PerformClick()
+        Assert.Equal("", MdlMain.FilePath(0, 1))
+        Ui.Expect(Ui.ChooseFile(album))
+        f.MenuItem6.PerformClick()
+
+        Assert.Equal(2, MdlMain.MaxPage)
+        Assert.Equal(Path.Combine(img, "p1.jpg"), MdlMain.FilePath(0, 1))
+        Assert.Equal(Path.Combine(img, "p2.jpg"), MdlMain.FilePath(1, 2))
+        Assert.NotNull(f.PctPhoto1.Image)
+        Assert.Equal("基礎配筋", f.txtPhotoTitle1.Text)
+        Assert.Equal("配筋検査" & vbCrLf & "かぶり厚さ確認", MdlMain.TextData(0, 1))
+        Assert.Equal("かぶり厚さ確認", MdlMain.TextTmp(1, 0, 1))
+        Assert.Equal("新築工事", f.TxtTitle.Text)
+        Ui.Done(f)
+    End Sub
+
+    <Fact>
+    Public Sub FileOfAnotherKindIsRefused()
+        Dim other = Path.Combine(Ui.TempDir(), "memo.wpf")
+        File.WriteAllText(other, "memo" & vbCrLf)
+        Dim f = Ui.Start()
+        Ui.Expect(Ui.ChooseFile(other), Ui.Press(DialogResult.OK))
+        Dim n = Ui.Seen.Count
+        f.MenuItem6.PerformClick()
+        Assert.Contains("ファイル形式が異なるため読み込みできません", Ui.Seen(n + 1))
+        Ui.Done(f)
+    End Sub
+
+    <Fact>
+    Public Sub MissingPhotoIsFoundByNameUnderTheSearchRoot()
+        Dim root = Ui.TempDir()
+        Dim img = Path.Combine(root, "img")
+        Directory.CreateDirectory(img)
+        Ui.Photo(img, "p1.jpg")
+        Dim album = Path.Combine(root, "a.wpf")
+        Dim f = Ui.Start()
+        Ui.List(f, img)
+        Ui.Put(f, 0, "p1.jpg")
+        MdlMain.PathName = album
+        f.MenuItem8.PerformClick()
+        Dim moved = Path.Combine(root, "移動", "写真")
+        Directory.CreateDirectory(Path.GetDirectoryName(moved))
+        Directory.Move(img, moved)
+        f.MenuItem5.PerformClick()
+
+        Ui.Expect(Ui.ChooseFile(album),
+                  Sub(d)
+                      Ui.Find(Of TextBox)(d, "DirectoriesTextBox").Text = root
+                      Ui.Press("Button1")(d)
+                  End Sub,
+                  Ui.Press(DialogResult.OK))
+        Dim n = Ui.Seen.Count
+        f.MenuItem6.PerformClick()
+
+        Assert.Contains("最適なファイルが見つかりました。", Ui.Seen(n + 2))
+        Assert.Equal(Path.Combine(moved, "p1.jpg"), MdlMain.FilePath(0, 1))
+        Assert.NotNull(f.PctPhoto1.Image)
+        Ui.Done(f)
+    End Sub
+
+End Class
