@@ -585,7 +585,7 @@ Partial Class FrmMain
         'PctPhoto3
         '
         Me.PctPhoto3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.PctPhoto3.Location = New System.Drawing.Point(80, 464)
+        Me.PctPhoto3.Location = New System.Drawing.Point(72, 0)
         Me.PctPhoto3.Name = "PctPhoto3"
         Me.PctPhoto3.Size = New System.Drawing.Size(280, 208)
         Me.PctPhoto3.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
@@ -687,9 +687,10 @@ Partial Class FrmMain
         Me.Panel3.Controls.Add(Me.BtnTurn3)
         Me.Panel3.Controls.Add(Me.BtnDel3)
         Me.Panel3.Controls.Add(Me.BtnText3)
+        Me.Panel3.Controls.Add(Me.PctPhoto3)
         Me.Panel3.Location = New System.Drawing.Point(8, 464)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(64, 208)
+        Me.Panel3.Size = New System.Drawing.Size(352, 208)
         Me.Panel3.TabIndex = 4
         '
         'BtnView3
@@ -1713,7 +1714,6 @@ Partial Class FrmMain
         Me.Controls.Add(Me.PctMame3)
         Me.Controls.Add(Me.PctPhoto1)
         Me.Controls.Add(Me.PctPhoto2)
-        Me.Controls.Add(Me.PctPhoto3)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel3)
