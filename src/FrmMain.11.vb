@@ -361,6 +361,9 @@ Partial Public Class FrmMain
         Me.Refresh()
 
         'プリンター選択
+        ' Until FrmPrint picks a printer (toolbar "print all" first), the default printer prints;
+        ' Mono takes a printer name of Nothing as no printer at all.
+        If PrinterN Is Nothing Then PrinterN = Me.PrtDocPage.PrinterSettings.PrinterName
         Me.PrtCoverPage.PrinterSettings.PrinterName = PrinterN
         Me.PrtDocPage.PrinterSettings.PrinterName = PrinterN
 

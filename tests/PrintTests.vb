@@ -106,6 +106,18 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub ToolbarPrintsAllPagesOnTheDefaultPrinter()
+        Dim f = Album(2)
+        Dim pages As New Pages(f.PrtDocPage)
+        Ui.Expect(Ui.Press(DialogResult.OK))
+        Dim n = Ui.Seen.Count
+        Ui.Tool(f, 7)
+        Assert.Contains("表紙は出力されません", Ui.Seen(n))
+        Assert.Equal(2, pages.Await(30))
+        Ui.Done(f)
+    End Sub
+
+    <Fact>
     Public Sub A3OnAPrinterWithoutA3AsksFirst()
         Dim f = Album(1)
         Dim pages As New Pages(f.PrtDocPage)
