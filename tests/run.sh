@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 need=""
-for p in mono-complete xvfb cups printer-driver-cups-pdf fonts-ipafont-gothic fonts-ipafont-mincho; do
+for p in mono-complete xvfb xauth cups printer-driver-cups-pdf fonts-ipafont-gothic fonts-ipafont-mincho; do
     dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
 done
 if [ -n "$need" ]; then
