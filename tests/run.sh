@@ -11,8 +11,9 @@ if [ -n "$need" ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
 # The printer is CUPS with its PDF printer, the default; it writes into ~/PDF of the printing user.
-lpstat -r >/dev/null 2>&1 || cupsd
-for i in $(seq 30); do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
+running() { lpstat -r 2>/dev/null | grep -q "scheduler is running"; }
+running || cupsd
+for i in $(seq 30); do running && break; sleep 1; done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E
 lpadmin -d PDF
 export PDF_DIR="$(getent passwd "$(id -un)" | cut -d: -f6)/PDF"
