@@ -3,10 +3,7 @@ Public Class AlbumTests
 
     <Fact>
     Public Sub NewAlbumAnsweredNoClearsEverything()
-        Dim dir = Ui.TempDir()
-        Ui.Photo(dir, "a.jpg")
-        Dim f = Ui.Start()
-        Ui.List(f, dir)
+        Dim f = Ui.Album("a.jpg")
         Ui.Put(f, 0, "a.jpg")
         f.BtnNext.PerformClick()
         MdlMain.D_CoName = "山田建設"

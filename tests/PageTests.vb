@@ -1,16 +1,6 @@
 ''' <summary>Jobs 13 to 16: page navigation, layout, page delete and auto-numbering, and the rules under them.</summary>
 Public Class PageTests
 
-    Private Shared Function Album(ParamArray names() As String) As FrmMain
-        Dim dir = Ui.TempDir()
-        For Each n In names
-            Ui.Photo(dir, n)
-        Next
-        Dim f = Ui.Start()
-        Ui.List(f, dir)
-        Return f
-    End Function
-
     Private Shared Function Layout(ByVal choice As String) As Action(Of Form)
         Return Sub(d)
                    Ui.Find(Of RadioButton)(d, choice).Checked = True
@@ -20,7 +10,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub NextMakesAPageOnlyAfterAFilledOne()
-        Dim f = Album("a.jpg")
+        Dim f = Ui.Album("a.jpg")
         Assert.False(f.BtnNext.Enabled)
         Ui.Put(f, 0, "a.jpg")
         Assert.True(f.BtnNext.Enabled)
@@ -39,7 +29,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub TwoPhotoLayoutMovesImageThreeToTheNextPage()
-        Dim f = Album("a.jpg", "b.jpg", "c.jpg")
+        Dim f = Ui.Album("a.jpg", "b.jpg", "c.jpg")
         Ui.Put(f, 0, "a.jpg")
         Ui.Put(f, 1, "b.jpg")
         Ui.Put(f, 2, "c.jpg")
@@ -64,7 +54,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub DeletingPageTwoMovesPageThreeUp()
-        Dim f = Album("a.jpg", "b.jpg", "c.jpg")
+        Dim f = Ui.Album("a.jpg", "b.jpg", "c.jpg")
         Ui.Put(f, 0, "a.jpg")
         f.BtnNext.PerformClick()
         Ui.Put(f, 0, "b.jpg")
@@ -82,7 +72,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub AutoNumberRunsAcrossPagesByLayout()
-        Dim f = Album("a.jpg")
+        Dim f = Ui.Album("a.jpg")
         Ui.Put(f, 0, "a.jpg")
         f.BtnNext.PerformClick()
         Ui.Expect(Layout("RdoLay1"))
@@ -127,7 +117,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub InsertedSlotAddsAPageOnlyWhenTheSpillHoldsSomething()
-        Dim f = Album("a.jpg", "b.jpg", "c.jpg", "d.jpg")
+        Dim f = Ui.Album("a.jpg", "b.jpg", "c.jpg", "d.jpg")
         Ui.Put(f, 0, "a.jpg")
         Ui.Put(f, 2, "c.jpg")
         f.BtnNext.PerformClick()

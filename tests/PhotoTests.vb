@@ -26,15 +26,13 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub ImageButtonPutsThePhotoOnThePage()
-        Dim dir = Ui.TempDir()
-        Dim a = Ui.Photo(dir, "a.jpg")
-        File.WriteAllText(Path.Combine(dir, "broken.jpg"), "not a photo")
-        Dim f = Ui.Start()
-        Ui.List(f, dir)
+        Dim f = Ui.Album("a.jpg")
+        File.WriteAllText(Path.Combine(f.TxtFilePath.Text, "broken.jpg"), "not a photo")
+        Ui.List(f, f.TxtFilePath.Text)
         Assert.False(f.BtnImage1.Enabled)
         Ui.Put(f, 0, "a.jpg")
 
-        Assert.Equal(a, MdlMain.FilePath(0, 1))
+        Assert.Equal(Path.Combine(f.TxtFilePath.Text, "a.jpg"), MdlMain.FilePath(0, 1))
         Assert.NotNull(f.PctPhoto1.Image)
         Assert.True(f.BtnView1.Enabled)
         Assert.EndsWith("  *", f.Text)
@@ -67,10 +65,7 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub TurnShowsALandscapePhotoUpright()
-        Dim dir = Ui.TempDir()
-        Ui.Photo(dir, "a.jpg", 400, 300)
-        Dim f = Ui.Start()
-        Ui.List(f, dir)
+        Dim f = Ui.Album("a.jpg")
         Ui.Put(f, 0, "a.jpg")
         Assert.True(f.PctPhoto1.Image.Width > f.PctPhoto1.Image.Height)
         f.BtnTurn1.PerformClick()
@@ -86,12 +81,7 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub DeletingImageTwoPullsTheNextImagesForward()
-        Dim dir = Ui.TempDir()
-        For Each n In {"a", "b", "c", "d", "e"}
-            Ui.Photo(dir, n & ".jpg")
-        Next
-        Dim f = Ui.Start()
-        Ui.List(f, dir)
+        Dim f = Ui.Album("a.jpg", "b.jpg", "c.jpg", "d.jpg", "e.jpg")
         Ui.Put(f, 0, "a.jpg")
         Ui.Put(f, 1, "b.jpg")
         Ui.Put(f, 2, "c.jpg")
@@ -135,10 +125,7 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub TitleIsKeptForItsSlotAndPage()
-        Dim dir = Ui.TempDir()
-        Ui.Photo(dir, "a.jpg")
-        Dim f = Ui.Start()
-        Ui.List(f, dir)
+        Dim f = Ui.Album("a.jpg")
         Ui.Put(f, 0, "a.jpg")
         f.txtPhotoTitle2.Text = "配筋状況"
         f.BtnNext.PerformClick()

@@ -29,11 +29,8 @@ Public Class PrintTests
                End Sub
     End Function
 
-    Private Shared Function Album(ByVal pageCount As Integer) As FrmMain
-        Dim dir = Ui.TempDir()
-        Ui.Photo(dir, "a.jpg")
-        Dim f = Ui.Start()
-        Ui.List(f, dir)
+    Private Shared Function FilledAlbum(ByVal pageCount As Integer) As FrmMain
+        Dim f = Ui.Album("a.jpg")
         For p = 1 To pageCount
             Ui.Put(f, 0, "a.jpg")
             f.txtPhotoTitle1.Text = "写真" & p
@@ -62,7 +59,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub AlbumPreviewDrawsEachPageButAnEmptyLastOne()
-        Dim f = Album(3)
+        Dim f = FilledAlbum(3)
         Assert.Equal(4, MdlMain.MaxPage)
         Dim pages As New Pages(f.PrtDocPage)
         Ui.Expect(Preview(pages))
@@ -73,7 +70,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub PrintDialogPrintsThisPageToThePrinter()
-        Dim f = Album(3)
+        Dim f = FilledAlbum(3)
         f.BtnBack.PerformClick()
         Dim pdfDir = Environment.GetEnvironmentVariable("PDF_DIR")
         Dim before = If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir).Length, 0)
@@ -107,7 +104,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub ToolbarPrintsAllPagesOnTheDefaultPrinter()
-        Dim f = Album(2)
+        Dim f = FilledAlbum(2)
         Dim pages As New Pages(f.PrtDocPage)
         Ui.Expect(Ui.Press(DialogResult.OK))
         Dim n = Ui.Seen.Count
@@ -119,7 +116,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub A3OnAPrinterWithoutA3AsksFirst()
-        Dim f = Album(1)
+        Dim f = FilledAlbum(1)
         Dim pages As New Pages(f.PrtDocPage)
         Ui.Expect(Sub(d)
                       Ui.Find(Of RadioButton)(d, "rdbA3").Checked = True

@@ -226,6 +226,17 @@ Friend Module Ui
         Return p
     End Function
 
+    ''' <summary>Starts the main window with these photos made in a new folder and listed.</summary>
+    Public Function Album(ByVal ParamArray names() As String) As FrmMain
+        Dim dir = TempDir()
+        For Each n In names
+            Photo(dir, n)
+        Next
+        Dim f = Start()
+        List(f, dir)
+        Return f
+    End Function
+
     ''' <summary>Lists a folder in the photo list as names only, as TxtFilePath and RdoImageN do.</summary>
     Public Sub List(ByVal f As FrmMain, ByVal dir As String)
         f.TxtFilePath.Text = dir
