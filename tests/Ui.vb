@@ -1,6 +1,18 @@
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: LeavesNoWindow>
+
+''' <summary>After each test, passed or failed, no window or dialog stays open for the next one.</summary>
+<AttributeUsage(AttributeTargets.Assembly)>
+Public Class LeavesNoWindowAttribute
+    Inherits Sdk.BeforeAfterTestAttribute
+
+    Public Overrides Sub After(ByVal methodUnderTest As MethodInfo)
+        Ui.CloseAll()
+    End Sub
+
+End Class
 
 ''' <summary>
 ''' Drives the program as a user does: starts the main window as Main does, answers the dialogs that
@@ -17,6 +29,8 @@ Friend Module Ui
     Private ReadOnly Opened As New List(Of Form)
     Private Unexpected As Form
     Private UnexpectedSince As Date
+    Private ReadOnly Answering As New List(Of Form)
+    Private Failure As Exception
 
     ''' <summary>Caption and text of every dialog answered, in order; the splash shows as its type name.</summary>
     Public ReadOnly Seen As New List(Of String)
@@ -53,7 +67,8 @@ Friend Module Ui
 
     ''' <summary>
     ''' An answer is posted to the dialog's message loop, so a dialog that the answer opens in turn
-    ''' gets the next answer while this one is still running.
+    ''' gets the next answer while this one is still running; the dialog it runs on gets none meanwhile,
+    ''' though the code's own DoEvents lets the timer tick. An answer that throws closes its dialog.
     ''' </summary>
     Private Sub Pump_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Pump.Tick
         If Busy Then Return
@@ -67,8 +82,15 @@ Friend Module Ui
             If Pending.Count = 0 AndAlso Idle IsNot Nothing Then
                 Dim a = Idle
                 Idle = Nothing
-                a()
+                Try
+                    a()
+                Catch ex As Exception
+                    CloseAll()
+                    Failure = ex
+                End Try
             End If
+        ElseIf Answering.Contains(dialogs.Last()) Then
+            Return
         ElseIf Pending.Count = 0 Then
             ' A dialog that no answer waits for is closed after a while, so a broken job fails
             ' instead of waiting for ever.
@@ -85,9 +107,17 @@ Friend Module Ui
             Seen.Add(top.Text & "|" & MessageText(top))
             If Not Opened.Contains(top) Then Opened.Add(top)
             Busy = True
+            Answering.Add(top)
             top.BeginInvoke(New Action(Sub()
                                            Busy = False
-                                           answer(top)
+                                           Try
+                                               answer(top)
+                                           Catch ex As Exception
+                                               Failure = ex
+                                               top.Close()
+                                           Finally
+                                               Answering.Remove(top)
+                                           End Try
                                        End Sub))
         End If
     End Sub
@@ -99,6 +129,20 @@ Friend Module Ui
     Public Sub Done(ByVal f As Form)
         ReleaseDialogs()
         f.Dispose()
+    End Sub
+
+    ''' <summary>Closes every window still open; a failed answer then fails the test.</summary>
+    Public Sub CloseAll()
+        ReleaseDialogs()
+        For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            f.Owner = Nothing
+            f.Dispose()
+        Next
+        Pending.Clear()
+        Idle = Nothing
+        Dim ex = Failure
+        Failure = Nothing
+        If ex IsNot Nothing Then Throw New InvalidOperationException("An answer failed: " & ex.Message, ex)
     End Sub
 
     Public Sub ReleaseDialogs()
@@ -206,6 +250,7 @@ Friend Module Ui
         MdlMain.PageColor = True
         MdlMain.D_PagePrint = True
         Pending.Clear()
+        Answering.Clear()
         Busy = False
     End Sub
 
