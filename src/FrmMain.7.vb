@@ -203,9 +203,9 @@ Partial Public Class FrmMain
 
         FilePath(btn_No, Page) = TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & LstFile.FocusedItem.Text
 
-        Imgred()
         ' A newly picked photo starts unrotated.
         PhotoTurn(btn_No, Page) = 0
+        Imgred()
 
         ChangeTag = "変更"
         ' The trailing "*" in the caption marks unsaved changes, together with ChangeTag.

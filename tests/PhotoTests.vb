@@ -65,12 +65,18 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub TurnShowsALandscapePhotoUpright()
-        Dim f = Ui.Album("a.jpg")
+        Dim f = Ui.Album("a.jpg", "b.jpg")
         Ui.Put(f, 0, "a.jpg")
         Assert.True(f.PctPhoto1.Image.Width > f.PctPhoto1.Image.Height)
         f.BtnTurn1.PerformClick()
         Assert.Equal(1, MdlMain.PhotoTurn(0, 1))
         Assert.True(f.PctPhoto1.Image.Height > f.PctPhoto1.Image.Width)
+        ' Another photo put into the turned slot starts unturned.
+        Ui.Expect(Ui.Press(DialogResult.Yes))
+        Ui.Put(f, 0, "b.jpg")
+        Assert.Equal(0, MdlMain.PhotoTurn(0, 1))
+        Assert.True(f.PctPhoto1.Image.Width > f.PctPhoto1.Image.Height)
+        f.BtnTurn1.PerformClick()
         For i = 1 To 3
             f.BtnTurn1.PerformClick()
         Next
