@@ -71,7 +71,8 @@ Public Class FrmTextEdit
             MdlMain.ChangeTag = "変更"
         End If
 
-        MdlMain.TextData(MdlMain.Btn_No, MdlMain.Page) = Me.TxtWord.Text
+        ' A typed line break is vbLf under Mono and vbCrLf on Windows; the caption keeps vbCrLf.
+        MdlMain.TextData(MdlMain.Btn_No, MdlMain.Page) = Replace(Replace(Me.TxtWord.Text, vbCrLf, vbLf), vbLf, vbCrLf)
 
         '========================================================================
         '【行数が制限オーバーしている行を区切ります】

@@ -35,7 +35,7 @@ Public Class AlbumTests
         Ui.Put(f, 0, "p1.jpg")
         f.txtPhotoTitle1.Text = "基礎配筋"
         Ui.Expect(Sub(d)
-                      Ui.Find(Of TextBox)(d, "TxtWord").Text = "配筋検査" & vbCrLf & "かぶり厚さ確認"
+                      Ui.Find(Of TextBox)(d, "TxtWord").Text = "配筋検査" & vbLf & "かぶり厚さ確認"
                       Ui.Press("OK")(d)
                   End Sub)
         f.BtnText1.PerformClick()
@@ -63,7 +63,7 @@ Public Class AlbumTests
         Assert.NotNull(f.PctPhoto1.Image)
         Assert.Equal("基礎配筋", f.txtPhotoTitle1.Text)
         Assert.Equal("配筋検査" & vbCrLf & "かぶり厚さ確認", MdlMain.TextData(0, 1))
-        Assert.Equal("かぶり厚さ確認", MdlMain.TextTmp(1, 0, 1))
+        Assert.Equal({"配筋検査", "かぶり厚さ確認", ""}, {MdlMain.TextTmp(0, 0, 1), MdlMain.TextTmp(1, 0, 1), MdlMain.TextTmp(2, 0, 1)})
         Assert.Equal("新築工事", f.TxtTitle.Text)
         Ui.Done(f)
     End Sub

@@ -113,7 +113,7 @@ Public Class PhotoTests
         Dim f = Ui.Start()
         Dim wide = New String("あ"c, 40)
         Ui.Expect(Sub(d)
-                      Ui.Find(Of TextBox)(d, "TxtWord").Text = "短い行" & vbCrLf & wide
+                      Ui.Find(Of TextBox)(d, "TxtWord").Text = "短い行" & vbLf & wide
                       Ui.Find(Of RadioButton)(d, "rdbLine6").Checked = True
                       Ui.Press("OK")(d)
                   End Sub)
