@@ -63,22 +63,23 @@ Public Class IndexDirectory
     End Sub
 
     ''' <summary>
-    ''' Subfolders are walked depth first, and each subfolder's files are appended after those of
-    ''' its own subfolders. Any exception, a write failure included, silently ends the loop for this
-    ''' folder.
+    ''' Subfolders are walked depth first, and each folder's files, the search root's included, are
+    ''' appended after those of its subfolders. Links to folders are not followed, since some lead
+    ''' back to a parent (/proc/self/root). Any exception, a write failure included, silently ends
+    ''' the walk of this folder.
     ''' </summary>
     Private Sub CreateIndexFile(ByVal DirectoryName As String)
         Try
             For Each DirectoryName1 As String In Directory.GetDirectories(DirectoryName)
                 'ディレクトリ
-                CreateIndexFile(DirectoryName1)
-
-                'ファイル
-                Dim Files() As String = Directory.GetFiles(DirectoryName1)
-
-                'インデックスファイルに書き込み
-                WriteIndexFile(Files)
+                If (File.GetAttributes(DirectoryName1) And FileAttributes.ReparsePoint) = 0 Then CreateIndexFile(DirectoryName1)
             Next
+
+            'ファイル
+            Dim Files() As String = Directory.GetFiles(DirectoryName)
+
+            'インデックスファイルに書き込み
+            WriteIndexFile(Files)
         Catch ex As Exception
             'アクセス権のないディレクトリは無視
         End Try

@@ -81,7 +81,7 @@ Public Class AlbumTests
     End Sub
 
     <Fact>
-    Public Sub MissingPhotoIsFoundByNameUnderTheSearchRoot()
+    Public Sub MissingPhotoIsFoundByNameInTheSearchRoot()
         Dim root = Ui.TempDir()
         Dim img = Path.Combine(root, "img")
         Directory.CreateDirectory(img)
@@ -99,7 +99,7 @@ Public Class AlbumTests
 
         Ui.Expect(Ui.ChooseFile(album),
                   Sub(d)
-                      Ui.Find(Of TextBox)(d, "DirectoriesTextBox").Text = root
+                      Ui.Find(Of TextBox)(d, "DirectoriesTextBox").Text = moved
                       Ui.Press("Button1")(d)
                   End Sub,
                   Ui.Press(DialogResult.OK))
@@ -110,6 +110,17 @@ Public Class AlbumTests
         Assert.Equal(Path.Combine(moved, "p1.jpg"), MdlMain.FilePath(0, 1))
         Assert.NotNull(f.PctPhoto1.Image)
         Ui.Done(f)
+    End Sub
+
+    <Fact>
+    Public Sub SearchDoesNotFollowALinkBackToAParent()
+        Dim root = Path.Combine(Ui.TempDir(), "写真")
+        Directory.CreateDirectory(root)
+        Ui.Photo(root, "p1.jpg")
+        Process.Start("ln", "-s .. """ & Path.Combine(root, "up") & """").WaitForExit()
+        Dim index As New IndexDirectory(Path.Combine(Ui.TempDir(), "index.txt"))
+        index.CreateIndexFile(root)
+        Assert.Equal({Path.Combine(root, "p1.jpg")}, index.GetFiles("p1.jpg").ToArray())
     End Sub
 
 End Class
