@@ -406,6 +406,7 @@ Partial Public Class FrmMain
                 LastPrtPage = MaxPage
                 PrtPage = 1
                 PrtPage_bu = 1
+                D_CountStart = CShort(txtStartPage.Text)
                 FilePrint()
             Case 9              '設定
                 Setupdia()

@@ -224,6 +224,7 @@ Partial Public Class FrmMain
             Else
                 D_PagePrint = False
             End If
+            D_CountStart = CShort(txtStartPage.Text)
 
             'ページ設定
             If D_PrintSize = "A4" Then
@@ -256,7 +257,11 @@ Partial Public Class FrmMain
             PrtPreviewDoc.Text = "印刷プレビュー"
             PrtPreviewDoc.Icon = Me.Icon
             PrtPreviewDoc.WindowState = FormWindowState.Maximized
+            ' Mono's preview leaves its own print controller on the document, so later prints would
+            ' draw into a preview; the one it had is put back, as .NET on Windows does itself.
+            Dim Controller As Printing.PrintController = PrtDocPage.PrintController
             PrtPreviewDoc.ShowDialog()
+            PrtDocPage.PrintController = Controller
             ImgCash()
         End If
 
@@ -272,6 +277,8 @@ Partial Public Class FrmMain
             MsgBox("現場情報が入力されていません。", MsgBoxStyle.Information, "プレビューデータ確認")
 
         Else
+            ' The print controller is put back after the preview, as in Printpreview.
+            Dim Controller As Printing.PrintController = PrtCoverPage.PrintController
 
             'ページ設定
             If D_PrintSize = "A4" Then
@@ -306,6 +313,7 @@ Partial Public Class FrmMain
                 PrtPreviewCover.Text = "メインページの印刷プレビュー"
                 PrtPreviewCover.ShowDialog()
             End If
+            PrtCoverPage.PrintController = Controller
 
             ImgCash()
         End If

@@ -934,11 +934,9 @@ Partial Public Class FrmMain
             If D_PagePrint = True Then
                 'ページ番号
                 cFont = D_TextF
-                ' Adding a number to the start page text converts the text to a number, and the
-                ' result is then joined as text. Example: start page "5" on PrtPage 3 prints "- 7
-                ' -". A start page that is not a number makes this statement fail, and the Resume
-                ' Next handler skips it once a layout has set that handler.
-                e.Graphics.DrawString("- " & txtStartPage.Text + PrtPage - 1 & " -", New Font(cFont, 10), System.Drawing.Brushes.Black, 185 + X, 277)
+                ' The start page is the album's, or the one given in FrmPrint. Example: start page 5
+                ' on PrtPage 3 prints "- 7 -".
+                e.Graphics.DrawString("- " & D_CountStart + PrtPage - 1 & " -", New Font(cFont, 10), System.Drawing.Brushes.Black, 185 + X, 277)
             End If
 
             '最終頁以外の場合１を足す

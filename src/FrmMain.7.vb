@@ -267,6 +267,7 @@ Partial Public Class FrmMain
         Else
             D_PagePrint = False
         End If
+        D_CountStart = CShort(txtStartPage.Text)
 
         Dim FrmPrint As New FrmPrint()
         FrmPrint.ShowDialog()

@@ -87,6 +87,7 @@ Public Class FrmPrint
         Else
             D_PagePrint = False
         End If
+        If IsNumeric(txtStartPage.Text) Then D_CountStart = CShort(txtStartPage.Text)
         '用紙設定
         If RdbA4.Checked = True Then
             D_PrintSize = "A4"

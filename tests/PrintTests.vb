@@ -29,6 +29,17 @@ Public Class PrintTests
                End Sub
     End Function
 
+    ''' <summary>The PDF files the PDF printer has written, once there are at least this many or time is up.</summary>
+    Private Shared Function Pdfs(Optional ByVal atLeast As Integer = 0) As Integer
+        Dim pdfDir = Environment.GetEnvironmentVariable("PDF_DIR")
+        Dim until = Now.AddSeconds(30)
+        Do
+            Dim count = If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir).Length, 0)
+            If count >= atLeast OrElse Now > until Then Return count
+            Threading.Thread.Sleep(200)
+        Loop
+    End Function
+
     Private Shared Function FilledAlbum(ByVal pageCount As Integer) As FrmMain
         Dim f = Ui.Album("a.jpg")
         For p = 1 To pageCount
@@ -69,11 +80,12 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub PrintDialogPrintsThisPageToThePrinter()
+    Public Sub PrintDialogPrintsThisPageToThePrinterAfterAPreview()
         Dim f = FilledAlbum(3)
         f.BtnBack.PerformClick()
-        Dim pdfDir = Environment.GetEnvironmentVariable("PDF_DIR")
-        Dim before = If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir).Length, 0)
+        Ui.Expect(Preview(New Pages(f.PrtDocPage)))
+        Ui.Tool(f, 6)
+        Dim before = Pdfs()
         Dim pages As New Pages(f.PrtDocPage)
         Ui.Expect(Sub(d)
                       Ui.Find(Of RadioButton)(d, "RdbNow").Checked = True
@@ -82,14 +94,15 @@ Public Class PrintTests
         f.MenuItem12.PerformClick()
         Assert.Equal(1, pages.Await(30))
         Assert.Equal(3, MdlMain.startPrtPage)
-        Dim until = Now.AddSeconds(30)
-        While (Not Directory.Exists(pdfDir) OrElse Directory.GetFiles(pdfDir).Length = before) AndAlso Now < until
-            Threading.Thread.Sleep(200)
-        End While
-        Assert.Equal(before + 1, Directory.GetFiles(pdfDir).Length)
+        Assert.Equal(before + 1, Pdfs(before + 1))
 
+        ' The dialog shows the album's start page; one typed there numbers the printed pages.
+        f.txtStartPage.Text = "5"
+        Dim shown As String = Nothing
         pages = New Pages(f.PrtDocPage)
         Ui.Expect(Sub(d)
+                      shown = Ui.Find(Of TextBox)(d, "txtStartPage").Text
+                      Ui.Find(Of TextBox)(d, "txtStartPage").Text = "10"
                       Ui.Find(Of RadioButton)(d, "RdbSitei").Checked = True
                       Ui.Find(Of NumericUpDown)(d, "numLpage").Value = 3
                       Ui.Find(Of NumericUpDown)(d, "numSPage").Value = 2
@@ -99,18 +112,24 @@ Public Class PrintTests
         f.MenuItem12.PerformClick()
         Assert.Equal(2, pages.Await(30))
         Assert.Equal({2, 3}, {MdlMain.startPrtPage, MdlMain.LastPrtPage})
+        Assert.Equal("5", shown)
+        Assert.Equal(10, MdlMain.D_CountStart)
+        Assert.Equal("5", f.txtStartPage.Text)
         Ui.Done(f)
     End Sub
 
     <Fact>
-    Public Sub ToolbarPrintsAllPagesOnTheDefaultPrinter()
+    Public Sub ToolbarPrintsTheCoverAndAllPagesOnTheDefaultPrinterAfterACoverPreview()
         Dim f = FilledAlbum(2)
-        Dim pages As New Pages(f.PrtDocPage)
-        Ui.Expect(Ui.Press(DialogResult.OK))
-        Dim n = Ui.Seen.Count
+        f.TxtTitle.Text = "市道改良工事"
+        Ui.Expect(Preview(New Pages(f.PrtCoverPage)))
+        Ui.Tool(f, 5)
+        Dim before = Pdfs()
+        Dim cover As New Pages(f.PrtCoverPage), pages As New Pages(f.PrtDocPage)
         Ui.Tool(f, 7)
-        Assert.Contains("表紙は出力されません", Ui.Seen(n))
+        Assert.Equal(1, cover.Await(30))
         Assert.Equal(2, pages.Await(30))
+        Assert.Equal(before + 2, Pdfs(before + 2))
         Ui.Done(f)
     End Sub
 
@@ -135,7 +154,7 @@ Public Class PrintTests
     <Fact>
     Public Sub EveryLayoutDrawsAPageWithItsNumber()
         Dim f = Ui.Start()
-        f.txtStartPage.Text = "5"
+        MdlMain.D_CountStart = 5
         MdlMain.TextData(0, 3) = "説明"
         MdlMain.D_PagePrint = True
         For layoutNo = 0 To 3
