@@ -23,6 +23,7 @@ Public Class FrmImgDel
                 TextData(Btn_No, Page) = ""
                 PhotoTitle(Btn_No, Page) = ""
                 PhotoTurn(Btn_No, Page) = 0
+                FileSize(Btn_No, Page) = ""
                 ' 8 is the TextLine value that every reset in this form gives an empty slot.
                 TextLine(Btn_No, Page) = 8
                 MamePath(Btn_No, Page) = ""

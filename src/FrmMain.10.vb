@@ -8,7 +8,8 @@ Partial Public Class FrmMain
     Private Sub NewFile()
         Dim ret As Integer
 
-        ' Cancel leaves everything as it is. Yes and No both go on to clear the album.
+        ' Cancel, or cancelling the save after Yes, leaves everything as it is. Otherwise Yes and
+        ' No both go on to clear the album.
         If ChangeTag = "変更" Then
             ret = MsgBox(PathName & " の内容は変更されています。" & vbCrLf & "変更を保存しますか？", vbQuestion + vbYesNoCancel)
             '       保存しますか?
@@ -16,6 +17,10 @@ Partial Public Class FrmMain
                 Case MsgBoxResult.Yes
 
                     FileUpdate()                '上書き保存
+                    If Cxl = True Then
+                        Cxl = False
+                        Exit Sub
+                    End If
 
                 Case MsgBoxResult.No
                 Case MsgBoxResult.Cancel
@@ -119,6 +124,7 @@ Partial Public Class FrmMain
 
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         FileUpdate()
+        Cxl = False
     End Sub
     '終了ボタン
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
@@ -394,6 +400,7 @@ Partial Public Class FrmMain
                 FileOpen_Sub()
             Case 3              '上書き保存
                 FileUpdate()
+                Cxl = False
             Case 5              '表紙プレビュー
                 Coverpreview()
             Case 6              '写真帳印刷

@@ -377,6 +377,8 @@ Partial Public Class FrmMain
 
         SupA3 = False
 
+        ' The list is refilled for the printer of this job.
+        listPaper.Items.Clear()
         For Each w In Me.PrtDocPage.PrinterSettings.PaperSizes
             listPaper.Items.Add(w.Kind)
         Next

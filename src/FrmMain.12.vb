@@ -119,8 +119,8 @@ Partial Public Class FrmMain
         GetBox = 0
         ' Spreads the title characters evenly from 64 to 144 mm. For example, 4 characters give a
         ' step of 78 / 3 = 26, drawn at 64, 90, 116 and 142. The loop variable is a Short, so the
-        ' step is rounded to whole millimetres.
-        For general = 64 + PLMargin To 144 + PLMargin Step (78 / (Len(txtTitle2.Text) - 1))
+        ' step is rounded to whole millimetres. A single character is drawn at 64.
+        For general = 64 + PLMargin To 144 + PLMargin Step (78 / Math.Max(Len(txtTitle2.Text) - 1, 1))
             e.Graphics.DrawString(lineAry(GetBox), New Font(fntFam, 24), _
                     Brushes.Black, (general), 60)
             GetBox = GetBox + 1
@@ -178,9 +178,10 @@ Partial Public Class FrmMain
         If LblText1_0.Width < 330 Then
             TitleFontSize = 16
         Else
-            ' Shrinks the font 1 pt for every 33 px beyond 330. For example, width 396 gives 16 -
-            ' 66 / 33 = 14 pt. Above 450 px the text also drops 1 mm to stay on its line.
-            TitleFontSize = 16 - (LblText1_0.Width - 330) / 33
+            ' Shrinks the font 1 pt for every 33 px beyond 330, down to 1 pt. For example, width
+            ' 396 gives 16 - 66 / 33 = 14 pt. Above 450 px the text also drops 1 mm to stay on its
+            ' line.
+            TitleFontSize = Math.Max(16 - (LblText1_0.Width - 330) / 33, 1)
             If LblText1_0.Width > 450 Then
                 fontsize = 1
             End If
@@ -193,7 +194,7 @@ Partial Public Class FrmMain
         If LblText1_0.Width < 330 Then
             TitleFontSize = 16
         Else
-            TitleFontSize = 16 - (LblText1_0.Width - 330) / 33
+            TitleFontSize = Math.Max(16 - (LblText1_0.Width - 330) / 33, 1)
             If LblText1_0.Width > 450 Then
                 fontsize = 1
             End If
@@ -207,7 +208,7 @@ Partial Public Class FrmMain
         If LblText1_0.Width < 330 Then
             TitleFontSize = 16
         Else
-            TitleFontSize = 16 - (LblText1_0.Width - 330) / 33
+            TitleFontSize = Math.Max(16 - (LblText1_0.Width - 330) / 33, 1)
             If LblText1_0.Width > 450 Then
                 fontsize = 1
             End If
@@ -221,7 +222,7 @@ Partial Public Class FrmMain
         If LblText1_0.Width < 330 Then
             TitleFontSize = 16
         Else
-            TitleFontSize = 16 - (LblText1_0.Width - 330) / 33
+            TitleFontSize = Math.Max(16 - (LblText1_0.Width - 330) / 33, 1)
             If LblText1_0.Width > 450 Then
                 fontsize = 1
             End If
@@ -236,7 +237,7 @@ Partial Public Class FrmMain
         Else
             ' This field has a narrower slot, so it starts shrinking at 200 px and loses 1 pt per
             ' 20 px. For example, width 240 gives 14 pt.
-            TitleFontSize = 16 - (LblText1_0.Width - 200) / 20
+            TitleFontSize = Math.Max(16 - (LblText1_0.Width - 200) / 20, 1)
             If LblText1_0.Width > 260 Then
                 fontsize = 1
             End If

@@ -27,13 +27,13 @@ Partial Public Class FrmMain
             nWidth(0) = 0
             ' LblText1_0 serves as a ruler: its Width after the title is set is taken as the
             ' title's width in pixels. Titles narrower than 275 print at 10 pt. Wider titles lose
-            ' one point per 25 pixels, rounded to a whole point when stored in the Int16.
-            ' Examples: 300 gives 9 pt and 325 gives 8 pt. Above 315 the title is also lowered 1
-            ' mm so the smaller text stays near its rule.
+            ' one point per 25 pixels, down to 1 pt, rounded to a whole point when stored in the
+            ' Int16. Examples: 300 gives 9 pt and 325 gives 8 pt. Above 315 the title is also
+            ' lowered 1 mm so the smaller text stays near its rule.
             If LblText1_0.Width < 275 Then
                 tFontSize(0) = 10
             Else
-                tFontSize(0) = 10 - ((LblText1_0.Width - 275) / 25)
+                tFontSize(0) = Math.Max(10 - ((LblText1_0.Width - 275) / 25), 1)
                 If LblText1_0.Width > 315 Then nWidth(0) = 1
             End If
             LblText1_0.Text = PhotoTitle(1, PrtPage)
@@ -41,7 +41,7 @@ Partial Public Class FrmMain
             If LblText1_0.Width < 275 Then
                 tFontSize(1) = 10
             Else
-                tFontSize(1) = 10 - ((LblText1_0.Width - 275) / 25)
+                tFontSize(1) = Math.Max(10 - ((LblText1_0.Width - 275) / 25), 1)
                 If LblText1_0.Width > 315 Then nWidth(1) = 1
             End If
             LblText1_0.Text = PhotoTitle(2, PrtPage)
@@ -49,7 +49,7 @@ Partial Public Class FrmMain
             If LblText1_0.Width < 275 Then
                 tFontSize(2) = 10
             Else
-                tFontSize(2) = 10 - ((LblText1_0.Width - 275) / 25)
+                tFontSize(2) = Math.Max(10 - ((LblText1_0.Width - 275) / 25), 1)
                 If LblText1_0.Width > 315 Then nWidth(2) = 1
             End If
             ' This clears the measuring label once all three widths have been taken.
@@ -179,7 +179,9 @@ Partial Public Class FrmMain
                     ' From here on, any statement that fails, such as opening a photo file that
                     ' cannot be read, is skipped by the Resume Next at ErrOut1, and drawing
                     ' carries on with the next statement. The handler stays in force for the rest
-                    ' of the procedure, including the right half of an A3 sheet.
+                    ' of the procedure, including the right half of an A3 sheet. tmpImg is cleared
+                    ' before each load, so a file that cannot be read leaves its box empty rather
+                    ' than drawing the picture held before.
                     On Error GoTo ErrOut1
                     '写真の印刷
                     For t = 0 To 2
@@ -216,6 +218,7 @@ Partial Public Class FrmMain
                         ' D_Blank is set. Otherwise the frame stays empty.
                         If FilePath(t, PrtPage) <> "" Then
                             '写真の表示
+                            tmpImg(t) = Nothing
                             Dim bmptmp As New Bitmap(FilePath(t, PrtPage))
                             ' The photo is scaled to 800 pixels wide with its aspect ratio kept;
                             ' for example, 4000 × 3000 becomes 800 × 600. The loaded source is
@@ -266,6 +269,7 @@ Partial Public Class FrmMain
                         If Mamezu(t, PrtPage) = 1 Then e.Graphics.DrawRectangle(pen, 145 + X, 61 + (t * 91), 46, 32)
                         If MamePath(t, PrtPage) <> "" And Mamezu(t, PrtPage) = 1 Then
                             '写真の表示
+                            tmpImg(t) = Nothing
                             Dim bmptmp As New Bitmap(MamePath(t, PrtPage))
                             ' Inset drawings are scaled to 640 pixels wide before rotation and are
                             ' held in the tmpImg entry of the same index as the photo.
@@ -401,6 +405,7 @@ Partial Public Class FrmMain
                         e.Graphics.DrawRectangle(pen, 30 + X, 16 + (t * 128), 88, 122)
                         If FilePath(t, PrtPage) <> "" Then
                             '写真の表示
+                            tmpImg(t) = Nothing
                             Dim bmptmp As New Bitmap(FilePath(t, PrtPage))
                             tmpImg(t) = New Bitmap(bmptmp, 800, 800 / (bmptmp.Width / bmptmp.Height))
                             bmptmp.Dispose()
@@ -441,6 +446,7 @@ Partial Public Class FrmMain
                         If Mamezu(t, PrtPage) = 1 Then e.Graphics.DrawRectangle(pen, 145 + X, 88 + (t * 128), 46, 32)
                         If MamePath(t, PrtPage) <> "" And Mamezu(t, PrtPage) = 1 Then
                             '写真の表示
+                            tmpImg(t) = Nothing
                             Dim bmptmp As New Bitmap(MamePath(t, PrtPage))
                             tmpImg(t) = New Bitmap(bmptmp, 640, 640 / (bmptmp.Width / bmptmp.Height))
                             bmptmp.Dispose()
@@ -574,6 +580,7 @@ Partial Public Class FrmMain
                     e.Graphics.DrawRectangle(pen, 30 + X, 144, 88, 122)
                     If FilePath(0, PrtPage) <> "" Then
                         '写真の表示
+                        tmpImg(0) = Nothing
                         Dim bmptmp As New Bitmap(FilePath(0, PrtPage))
                         tmpImg(0) = New Bitmap(bmptmp, 800, 800 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()
@@ -605,6 +612,7 @@ Partial Public Class FrmMain
                     End If
                     If FilePath(1, PrtPage) <> "" Then
                         '写真の表示
+                        tmpImg(1) = Nothing
                         Dim bmptmp As New Bitmap(FilePath(1, PrtPage))
                         tmpImg(1) = New Bitmap(bmptmp, 800, 800 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()
@@ -640,6 +648,7 @@ Partial Public Class FrmMain
                     If Mamezu(0, PrtPage) = 1 Then e.Graphics.DrawRectangle(pen, 145 + X, 71, 46, 32)
                     If MamePath(0, PrtPage) <> "" And Mamezu(0, PrtPage) = 1 Then
                         '写真の表示
+                        tmpImg(0) = Nothing
                         Dim bmptmp As New Bitmap(MamePath(0, PrtPage))
                         tmpImg(0) = New Bitmap(bmptmp, 640, 640 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()
@@ -669,6 +678,7 @@ Partial Public Class FrmMain
                     If Mamezu(1, PrtPage) = 1 Then e.Graphics.DrawRectangle(pen, 145 + X, 216, 46, 32)
                     If MamePath(1, PrtPage) <> "" And Mamezu(1, PrtPage) = 1 Then
                         '写真の表示
+                        tmpImg(1) = Nothing
                         Dim bmptmp As New Bitmap(MamePath(1, PrtPage))
                         tmpImg(1) = New Bitmap(bmptmp, 640, 640 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()
@@ -801,6 +811,7 @@ Partial Public Class FrmMain
                     e.Graphics.DrawRectangle(pen, 14 + X, 177, 122, 88)
                     If FilePath(0, PrtPage) <> "" Then
                         '写真の表示
+                        tmpImg(0) = Nothing
                         Dim bmptmp As New Bitmap(FilePath(0, PrtPage))
                         tmpImg(0) = New Bitmap(bmptmp, 800, 800 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()
@@ -832,6 +843,7 @@ Partial Public Class FrmMain
                     End If
                     If FilePath(1, PrtPage) <> "" Then
                         '写真の表示
+                        tmpImg(1) = Nothing
                         Dim bmptmp As New Bitmap(FilePath(1, PrtPage))
                         tmpImg(1) = New Bitmap(bmptmp, 800, 800 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()
@@ -867,6 +879,7 @@ Partial Public Class FrmMain
                     If Mamezu(0, PrtPage) = 1 Then e.Graphics.DrawRectangle(pen, 145 + X, 88, 46, 32)
                     If MamePath(0, PrtPage) <> "" And Mamezu(0, PrtPage) = 1 Then
                         '写真の表示
+                        tmpImg(0) = Nothing
                         Dim bmptmp As New Bitmap(MamePath(0, PrtPage))
                         tmpImg(0) = New Bitmap(bmptmp, 640, 640 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()
@@ -896,6 +909,7 @@ Partial Public Class FrmMain
                     If Mamezu(1, PrtPage) = 1 Then e.Graphics.DrawRectangle(pen, 145 + X, 233, 46, 32)
                     If MamePath(1, PrtPage) <> "" And Mamezu(1, PrtPage) = 1 Then
                         '写真の表示
+                        tmpImg(1) = Nothing
                         Dim bmptmp As New Bitmap(MamePath(1, PrtPage))
                         tmpImg(1) = New Bitmap(bmptmp, 640, 640 / (bmptmp.Width / bmptmp.Height))
                         bmptmp.Dispose()

@@ -230,8 +230,8 @@ Partial Public Class FrmMain
             MameImgred()
             PctMame1.Image = MametmpImg(0)
             ' The "0,0" format groups digits in thousands with the current culture's separator, so
-            ' 1234567 becomes 1,234,567.
-            MameSize(0, Page) = Format(FileLen(MamePath(0, Page)), "0,0")
+            ' 1234567 becomes 1,234,567. A file that failed to load has had its path cleared.
+            If MamePath(0, Page) <> "" Then MameSize(0, Page) = Format(FileLen(MamePath(0, Page)), "0,0")
         Else
             PctMame1.Image = Nothing
         End If
@@ -240,7 +240,7 @@ Partial Public Class FrmMain
             Btn_No = 1
             MameImgred()
             PctMame2.Image = MametmpImg(1)
-            MameSize(1, Page) = Format(FileLen(MamePath(1, Page)), "0,0")
+            If MamePath(1, Page) <> "" Then MameSize(1, Page) = Format(FileLen(MamePath(1, Page)), "0,0")
         Else
             PctMame2.Image = Nothing
         End If
@@ -249,7 +249,7 @@ Partial Public Class FrmMain
             Btn_No = 2
             MameImgred()
             PctMame3.Image = MametmpImg(2)
-            MameSize(2, Page) = Format(FileLen(MamePath(2, Page)), "0,0")
+            If MamePath(2, Page) <> "" Then MameSize(2, Page) = Format(FileLen(MamePath(2, Page)), "0,0")
         Else
             PctMame3.Image = Nothing
         End If
@@ -367,7 +367,7 @@ Partial Public Class FrmMain
     Private Sub PctMame1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PctMame1.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) = True Then
             e.Effect = DragDropEffects.Copy
-        Else
+        ElseIf Dragpath <> "" Then
             e.Effect = DragDropEffects.Copy
         End If
     End Sub
@@ -388,7 +388,7 @@ Partial Public Class FrmMain
     Private Sub PctMame2_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PctMame2.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) = True Then
             e.Effect = DragDropEffects.Copy
-        Else
+        ElseIf Dragpath <> "" Then
             e.Effect = DragDropEffects.Copy
         End If
     End Sub
@@ -409,7 +409,7 @@ Partial Public Class FrmMain
     Private Sub PctMame3_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PctMame3.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) = True Then
             e.Effect = DragDropEffects.Copy
-        Else
+        ElseIf Dragpath <> "" Then
             e.Effect = DragDropEffects.Copy
         End If
     End Sub
@@ -497,9 +497,10 @@ Partial Public Class FrmMain
             Me.Activate()
             MsgBox("未対応の形式です。", MsgBoxStyle.Exclamation + MsgBoxStyle.MsgBoxSetForeground, "読み込みエラー")
 
-            ' Any exception ends up here, not only an unreadable format. Clearing the path makes
-            ' every caller treat the slot as empty.
+            ' Any exception ends up here, not only an unreadable format. Clearing the path and the
+            ' picture makes every caller treat the slot as empty.
             MamePath(Btn_No, Page) = ""
+            MametmpImg(Btn_No) = Nothing
         End Try
 
     End Sub

@@ -12,7 +12,8 @@ Partial Public Class FrmMain
         ' Writing Text here raises TextChanged again; "1" passes every check, so it stops after
         ' one more round.
         If IsNumeric(txtStartPage.Text) = False Then txtStartPage.Text = "1"
-        If IsNumeric(txtStartPage.Text) And CDbl(txtStartPage.Text) <= 0 Then
+        ' Above 32767 the print's CShort would overflow.
+        If IsNumeric(txtStartPage.Text) And (CDbl(txtStartPage.Text) <= 0 Or CDbl(txtStartPage.Text) > 32767) Then
             txtStartPage.Text = "1"
 
         End If

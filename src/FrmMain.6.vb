@@ -176,7 +176,13 @@ Partial Public Class FrmMain
                     LstFile.Items.Add(LstFile22)
                     ' In list view no thumbnails are built, which makes the listing much faster.
                     If RdoImageN.Checked = False Then
-                        sourceBMP = New Bitmap(TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & FileSystemInfo2.Name)
+                        ' A file that does not load as a picture gets a blank thumbnail, so the
+                        ' listing goes on and the later items keep their own thumbnails.
+                        Try
+                            sourceBMP = New Bitmap(TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & FileSystemInfo2.Name)
+                        Catch ex As ArgumentException
+                            sourceBMP = New Bitmap(200, 150)
+                        End Try
                         ' Thumbnails are always built at 200x150, the largest view size, whatever
                         ' size the radio buttons chose.
                         destBMP = New Bitmap(sourceBMP, New Size(200, 150))
@@ -229,7 +235,8 @@ Partial Public Class FrmMain
         NowLayout = PageLayout(Page)
 
         Dim Frm As New FrmLayout
-        Frm.ShowDialog()
+        ' The close box, like Cancel and Escape, leaves the layout as it was.
+        If Frm.ShowDialog() = DialogResult.Cancel Then PageLayout(Page) = NowLayout
         Refresh()
         If Not PageLayout(Page) = NowLayout Then
             ' Layout 0 is the only three-photo layout, so leaving it drops slot 2; on page 50 that

@@ -700,10 +700,10 @@ Partial Public Class FrmMain
 
     Private Sub PctPhoto1_DragEnter(ByVal sender As Object, _
                                 ByVal e As System.Windows.Forms.DragEventArgs) Handles PctPhoto1.DragEnter
-        ' Copy is allowed whatever format is being dragged.
+        ' Copy is allowed for a file list, or for a drag from the file list, which sets Dragpath.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
-        Else
+        ElseIf Dragpath <> "" Then
             e.Effect = DragDropEffects.Copy
         End If
 
@@ -734,7 +734,7 @@ Partial Public Class FrmMain
                                     ByVal e As System.Windows.Forms.DragEventArgs) Handles PctPhoto2.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
-        Else
+        ElseIf Dragpath <> "" Then
             e.Effect = DragDropEffects.Copy
         End If
 
@@ -765,7 +765,7 @@ Partial Public Class FrmMain
                                     ByVal e As System.Windows.Forms.DragEventArgs) Handles PctPhoto3.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
-        Else
+        ElseIf Dragpath <> "" Then
             e.Effect = DragDropEffects.Copy
         End If
 
@@ -783,6 +783,8 @@ Partial Public Class FrmMain
         '前と中身が異なる場合にはイメージ変更による状態保存必要
         If Not FilePath(btn_No, Page) = PreviewPath Then
             ChangeTag = "変更"
+            ' A new photo starts unturned, as in PhotoOpen.
+            PhotoTurn(btn_No, Page) = 0
 
             Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName & "  *"
         End If

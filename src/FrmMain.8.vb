@@ -138,6 +138,9 @@ Partial Public Class FrmMain
                 End If
                 ImgCash()
                 PageReflesh()
+            Else
+                ' An empty last page is not deleted, so nothing has changed.
+                Cxl = True
             End If
         End If
 
@@ -337,6 +340,8 @@ Partial Public Class FrmMain
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         FileNewSave()
+        ' Only the callers that go on after a save read Cxl, so a cancelled save clears it here.
+        Cxl = False
     End Sub
 
     Private Sub FileUpdate()
@@ -352,9 +357,13 @@ Partial Public Class FrmMain
         If ChangeTag = "変更" Then
             s = MsgBox(MdlMain.PathName & " の内容は変更されています。" & vbCrLf & "変更を保存しますか？", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Nothing)
             ' On Yes the project is saved, on No the changes are discarded, and on Cancel the open
-            ' is aborted before any dialog appears.
+            ' is aborted before any dialog appears. Cancelling the save aborts the open too.
             If s = MsgBoxResult.Yes Then
                 FileUpdate()
+                If Cxl = True Then
+                    Cxl = False
+                    Exit Sub
+                End If
             ElseIf s = MsgBoxResult.Cancel Then
                 Exit Sub
             End If

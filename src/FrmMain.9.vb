@@ -15,7 +15,8 @@ Partial Public Class FrmMain
         Page = 1
         MaxPage = 1
         ' Clearing runs before the format check, so a rejected file still leaves the album empty.
-        ' Only pages 1-50 are cleared, and index 0 keeps its old values.
+        ' Only pages 1-50 are cleared, and index 0 keeps its old values. Sketches and line counts
+        ' are cleared too, since the oldest format carries neither.
         For J = 1 To 50
             For I = 0 To 2
                 FilePath(I, J) = ""
@@ -23,6 +24,11 @@ Partial Public Class FrmMain
                 PhotoTitle(I, J) = ""
                 PhotoTurn(I, J) = 0
                 FileSize(I, J) = ""
+                MamePath(I, J) = ""
+                MameTurn(I, J) = 0
+                MameSize(I, J) = ""
+                Mamezu(I, J) = 0
+                TextLine(I, J) = 8
                 For myPage = 0 To 7
                     TextTmp(myPage, I, J) = ""
                 Next myPage
@@ -200,11 +206,10 @@ Loop1:
                     Temp = LineInput(FileNo)
                     If Temp <> "" Then
                         ' A relative entry is resolved against the folder of the base file.
-                        ' LocalPath and UrlDecode turn the URI back into a file path, and "/"
-                        ' becomes the path separator. An empty line means an empty slot.
+                        ' LocalPath turns the URI back into a file path, already unescaped, and
+                        ' "/" becomes the path separator. An empty line means an empty slot.
                         myuri2 = New System.Uri(myuri1, Temp)
                         FilePath(I, J) = myuri2.LocalPath
-                        FilePath(I, J) = System.Web.HttpUtility.UrlDecode(FilePath(I, J))
                         FilePath(I, J) = FilePath(I, J).Replace("/", System.IO.Path.DirectorySeparatorChar)
                     Else
                         FilePath(I, J) = ""
@@ -325,7 +330,6 @@ Loop2:
                         If Temp <> "" Then
                             myuri2 = New System.Uri(myuri1, Temp)
                             MamePath(I, J) = myuri2.LocalPath
-                            MamePath(I, J) = System.Web.HttpUtility.UrlDecode(MamePath(I, J))
                             MamePath(I, J) = MamePath(I, J).Replace("/", System.IO.Path.DirectorySeparatorChar)
                         Else
                             MamePath(I, J) = ""
@@ -414,7 +418,6 @@ Loop2:
             If Temp <> "" Then
                 myuri2 = New System.Uri(myuri1, Temp)
                 FindPath = myuri2.LocalPath
-                FindPath = System.Web.HttpUtility.UrlDecode(FindPath)
                 FindPath = FindPath.Replace("/", System.IO.Path.DirectorySeparatorChar)
                 FindPath = System.IO.Path.GetDirectoryName(FindPath) & System.IO.Path.DirectorySeparatorChar
             End If

@@ -42,6 +42,8 @@ Public Class FrmPreview
         End If
 
         ImgPhoto.Image = ResizeBMP
+        ' The resized copy is separate, so disposing the original releases the photo file.
+        OrgBMP.Dispose()
 
         Me.Text = PreviewPath
 

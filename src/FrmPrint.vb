@@ -87,7 +87,7 @@ Public Class FrmPrint
         Else
             D_PagePrint = False
         End If
-        If IsNumeric(txtStartPage.Text) Then D_CountStart = CShort(txtStartPage.Text)
+        If IsNumeric(txtStartPage.Text) AndAlso CDbl(txtStartPage.Text) <= 32767 Then D_CountStart = CShort(txtStartPage.Text)
         '用紙設定
         If RdbA4.Checked = True Then
             D_PrintSize = "A4"

@@ -5,6 +5,11 @@
 Public Class FrmTextEdit
     Inherits System.Windows.Forms.Form
 
+    ' The line count and ChangeTag as the dialog found them. The line buttons write both at once,
+    ' so Cancel puts them back.
+    Private OldLine As Short
+    Private OldTag As String
+
     Private Sub FrmTextEdit_Load(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles MyBase.Load
         TxtWord.Text = MdlMain.TextData(MdlMain.Btn_No, MdlMain.Page)
@@ -16,6 +21,8 @@ Public Class FrmTextEdit
 
         ' Only 5 to 8 check a button. Any other value leaves all four unchecked, and TextLine
         ' keeps its value.
+        OldLine = MdlMain.TextLine(MdlMain.Btn_No, MdlMain.Page)
+        OldTag = MdlMain.ChangeTag
         Select Case MdlMain.TextLine(MdlMain.Btn_No, MdlMain.Page)
             Case 8
                 rdbLine8.Checked = True
@@ -28,9 +35,10 @@ Public Class FrmTextEdit
         End Select
 
         ' Setting the line radio buttons above raises their CheckedChanged handlers, which set
-        ' ChangeText to True. This reset must come after them, or merely opening the dialog would
-        ' count as a change.
+        ' ChangeText to True and ChangeTag to changed. These resets must come after them, or merely
+        ' opening the dialog would count as a change.
         MdlMain.ChangeText = False
+        MdlMain.ChangeTag = OldTag
 
 
         ' A value outside 0 to 3 leaves the designer default "なし" checked, so pressing OK stores
@@ -106,9 +114,9 @@ Public Class FrmTextEdit
                 Temp_Text = Strings.Right(Temp_Text, Len(Temp_Text) - (a1 + 1))
                 Exit For
             Else
-                ' This is a width wrap at 262 pixels, with no break in the text. The first line
-                ' wraps at 262 or more, while later lines wrap only above 262.
-                If Me.LblText.Size.Width >= 262 Then
+                ' This is a width wrap above 262 pixels, as on every line, with no break in the
+                ' text.
+                If Me.LblText.Size.Width > 262 Then
                     MdlMain.TextTmp(0, MdlMain.Btn_No, MdlMain.Page) = Strings.Left(Temp_Text, a1 - 1)
                     ' Only the a1-1 characters taken are removed. The rest, starting at character
                     ' a1, begins the next line, and no CRLF is skipped.
@@ -263,6 +271,8 @@ Public Class FrmTextEdit
 
     Private Sub BtnCxl_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles BtnCxl.Click
+        MdlMain.TextLine(MdlMain.Btn_No, MdlMain.Page) = OldLine
+        MdlMain.ChangeTag = OldTag
         Me.Close()
     End Sub
 

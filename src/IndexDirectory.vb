@@ -66,9 +66,10 @@ Public Class IndexDirectory
     ''' Subfolders are walked depth first, and each folder's files, the search root's included, are
     ''' appended after those of its subfolders. Links to folders are not followed, since some lead
     ''' back to a parent (/proc/self/root). Any exception, a write failure included, silently ends
-    ''' the walk of this folder.
+    ''' the walk of this folder. Once Cxl is set, no further folder is walked.
     ''' </summary>
     Private Sub CreateIndexFile(ByVal DirectoryName As String)
+        If Cxl = True Then Return
         Try
             For Each DirectoryName1 As String In Directory.GetDirectories(DirectoryName)
                 'ディレクトリ

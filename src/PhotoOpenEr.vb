@@ -73,10 +73,11 @@ Public Class PhotoOpenEr
                         ' FindPath keeps a trailing path separator so the file name can be appended
                         ' directly.
                         FindPath = FolderBrowserDialog1.SelectedPath & System.IO.Path.DirectorySeparatorChar
-                        FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
                         ' The Bitmap loaded from the file is disposed right after the 280x208 copy
-                        ' is made, so the photo file is not left open.
-                        Dim tmppic As New Bitmap(FilePath(Btn_No, Page))
+                        ' is made, so the photo file is not left open. The path changes only once
+                        ' the file has loaded.
+                        Dim tmppic As New Bitmap(tmpPath)
+                        FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
                         tmpImg(Btn_No) = New Bitmap(tmppic, 280, 208)
                         tmppic.Dispose()
                         ChangeTag = "変更"
@@ -86,8 +87,8 @@ Public Class PhotoOpenEr
                     Else
                         If MsgBox("同名のファイルが見つかりましたが、ファイルサイズ情報がないか、サイズが異なる為" & vbCr & "目的のファイルではない可能性があります。" & vbCr & vbCr & "読み込みを継続しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "読み込み確認") = MsgBoxResult.Yes Then
                             FindPath = FolderBrowserDialog1.SelectedPath & System.IO.Path.DirectorySeparatorChar
+                            Dim tmppic As New Bitmap(tmpPath)
                             FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
-                            Dim tmppic As New Bitmap(FilePath(Btn_No, Page))
                             tmpImg(Btn_No) = New Bitmap(tmppic, 280, 208)
                             tmppic.Dispose()
                             ChangeTag = "変更"
@@ -99,9 +100,12 @@ Public Class PhotoOpenEr
                     MessageBox.Show("指定の場所にはありません。もう一度確認してください。")
                 End If
             End If
+        Catch ex As ArgumentException
+            ' The file found is not a picture that loads.
+            MsgBox("未対応の形式です。", MsgBoxStyle.Exclamation, "読み込みエラー")
         Catch ex As Exception
-            ' Any exception in the Try block lands here, including a failed Bitmap load, and it
-            ' always shows this same access message.
+            ' Any other exception in the Try block lands here, and it always shows this same
+            ' access message.
             MsgBox("指定したフォルダへのアクセスが拒否されました。", MsgBoxStyle.Critical, "アクセスエラー")
             System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
         End Try
@@ -231,10 +235,16 @@ Public Class PhotoOpenEr
             ExistCheck = CStr(PathListBox.Items(0))
             If MsgBox("同名のファイルが見つかりましたが、ファイルサイズ情報がないか、サイズが異なる為" & vbCr & "目的のファイルではない可能性があります。" & vbCr & vbCr & "読み込みを継続しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "読み込み確認") = MsgBoxResult.Yes Then
                 FindPath = System.IO.Path.GetDirectoryName(ExistCheck) & System.IO.Path.DirectorySeparatorChar
+                ' A file that does not load as a picture leaves the slot's path as it was.
+                Try
+                    Dim tmppic As New Bitmap(FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page)))
+                    tmpImg(Btn_No) = New Bitmap(tmppic, 280, 208)
+                    tmppic.Dispose()
+                Catch ex As ArgumentException
+                    MsgBox("未対応の形式です。", MsgBoxStyle.Exclamation, "読み込みエラー")
+                    Exit Sub
+                End Try
                 FilePath(Btn_No, Page) = FindPath & System.IO.Path.GetFileName(FilePath(Btn_No, Page))
-                Dim tmppic As New Bitmap(FilePath(Btn_No, Page))
-                tmpImg(Btn_No) = New Bitmap(tmppic, 280, 208)
-                tmppic.Dispose()
                 ChangeTag = "変更"
                 Me.Text = System.Reflection.Assembly.GetExecutingAssembly.GetName().Name & " - " & PathName & "  *"
                 Me.Close()

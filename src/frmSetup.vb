@@ -326,10 +326,11 @@ Partial Public Class FrmSetup
         End If
 
         '表紙フォント
-        MdlMain.D_CoverF = CStr(ComboBox1.SelectedItem)
-        MdlMain.D_CoverText = CStr(ComboBox2.SelectedItem)
-        MdlMain.D_TitleF = CStr(ComboBox3.SelectedItem)
-        MdlMain.D_TextF = CStr(ComboBox4.SelectedItem)
+        ' A saved font that is no longer installed loads unselected, and keeps its name here.
+        If ComboBox1.SelectedIndex >= 0 Then MdlMain.D_CoverF = CStr(ComboBox1.SelectedItem)
+        If ComboBox2.SelectedIndex >= 0 Then MdlMain.D_CoverText = CStr(ComboBox2.SelectedItem)
+        If ComboBox3.SelectedIndex >= 0 Then MdlMain.D_TitleF = CStr(ComboBox3.SelectedItem)
+        If ComboBox4.SelectedIndex >= 0 Then MdlMain.D_TextF = CStr(ComboBox4.SelectedItem)
 
         ' The warning appears only when at least one of the four fonts differs from the values
         ' recorded at load.
@@ -595,12 +596,13 @@ Partial Public Class FrmSetup
     End Sub
 
     ''' <summary>
-    ''' Keeps the count between 0 and 4, and an empty box becomes "1"; for example, "7" becomes "4".
+    ''' Keeps the count between 0 and 4, and an empty box or text that is not a number becomes "1";
+    ''' for example, "7" becomes "4".
     ''' Setting Text here raises TextChanged again, and that second pass finds a value in range and
     ''' stops.
     ''' </summary>
     Private Sub cmbP_L_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbP_L.TextChanged
-        If cmbP_L.Text = "" Then
+        If Not IsNumeric(cmbP_L.Text) Then
             cmbP_L.Text = CStr(1)
         End If
         If CDbl(cmbP_L.Text) < 0 Then
@@ -612,7 +614,7 @@ Partial Public Class FrmSetup
     End Sub
 
     Private Sub cmbT_L_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbT_L.TextChanged
-        If cmbT_L.Text = "" Then
+        If Not IsNumeric(cmbT_L.Text) Then
             cmbT_L.Text = CStr(1)
         End If
         If CDbl(cmbT_L.Text) < 0 Then
@@ -624,8 +626,8 @@ Partial Public Class FrmSetup
     End Sub
 
     ''' <summary>
-    ''' An empty box, non-numeric text or a value of 0 or less all become "1". There is no upper
-    ''' limit here, and OK converts the value with CShort.
+    ''' An empty box, non-numeric text, a value of 0 or less or one above 32767, which OK could not
+    ''' convert with CShort, all become "1".
     ''' </summary>
     Private Sub txtStartPage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStartPage.TextChanged
         If txtStartPage.Text = "" Then
@@ -635,7 +637,7 @@ Partial Public Class FrmSetup
             txtStartPage.Text = "1"
         End If
         If IsNumeric(txtStartPage.Text) = True And _
-        CDbl(txtStartPage.Text) <= 0 Then
+        (CDbl(txtStartPage.Text) <= 0 Or CDbl(txtStartPage.Text) > 32767) Then
             txtStartPage.Text = "1"
         End If
     End Sub

@@ -49,6 +49,12 @@ Public Class PageTests
                   End Sub)
         f.BtnLayout.PerformClick()
         Assert.Equal(1, MdlMain.PageLayout(1))
+        Ui.Expect(Sub(d)
+                      Ui.Find(Of RadioButton)(d, "RdoLay2").Checked = True
+                      d.Close()
+                  End Sub)
+        f.BtnLayout.PerformClick()
+        Assert.Equal(1, MdlMain.PageLayout(1))
         Ui.Done(f)
     End Sub
 

@@ -8,17 +8,18 @@ Public Class PhotoTests
         Ui.Photo(dir, "b.jpg")
         Ui.Photo(dir, "c.bmp")
         File.WriteAllText(Path.Combine(dir, "d.txt"), "memo")
+        File.WriteAllText(Path.Combine(dir, "b2.jpg"), "not a photo")
         Dim f = Ui.Start()
         f.TxtFilePath.Text = dir
         For Each r In {f.RdoImageS, f.RdoImageL, f.RdoImageM}
             r.PerformClick()
             Assert.Equal(View.LargeIcon, f.LstFile.View)
-            Assert.Equal({"a.jpg", "b.jpg", "c.bmp"}, f.LstFile.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
-            Assert.Equal(3, f.ImgView.Images.Count)
+            Assert.Equal({"a.jpg", "b.jpg", "b2.jpg", "c.bmp"}, f.LstFile.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
+            Assert.Equal(4, f.ImgView.Images.Count)
         Next
         f.RdoImageN.PerformClick()
         Assert.Equal(View.List, f.LstFile.View)
-        Assert.Equal(3, f.LstFile.Items.Count)
+        Assert.Equal(4, f.LstFile.Items.Count)
         Assert.Equal(0, f.ImgView.Images.Count)
         Assert.False(f.TxtImage.Visible)
         Ui.Done(f)
@@ -126,6 +127,13 @@ Public Class PhotoTests
         Assert.Equal(6, MdlMain.TextLine(0, 1))
         Assert.Equal(6, Ui.Rules(f, 1).Length)
         Assert.Equal(lines, Ui.Field(Of Label())(f, "TxtLabel1").Select(Function(l) l.Text).ToArray())
+
+        Ui.Expect(Sub(d)
+                      Ui.Find(Of RadioButton)(d, "rdbLine8").Checked = True
+                      Ui.Press("キャンセル")(d)
+                  End Sub)
+        f.BtnText1.PerformClick()
+        Assert.Equal(6, MdlMain.TextLine(0, 1))
         Ui.Done(f)
     End Sub
 
@@ -158,6 +166,21 @@ Public Class PhotoTests
 
         Assert.Equal(sketch, MdlMain.MamePath(0, 1))
         Assert.Equal(New Size(107, 80), f.PctMame1.Image.Size)
+
+        Dim text As New DataObject(DataFormats.Text, "memo")
+        For Each box In {f.PctMame1, f.PctPhoto1}
+            Dim enter As New DragEventArgs(text, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+            Ui.Invoke(box, "OnDragEnter", enter)
+            Assert.Equal(DragDropEffects.None, enter.Effect)
+        Next
+
+        File.WriteAllText(sketch, "not a picture")
+        Ui.Expect(Ui.Press("OK"), Ui.Press(DialogResult.OK))
+        Dim n = Ui.Seen.Count
+        f.BtnText1.PerformClick()
+        Assert.Contains("未対応の形式です。", Ui.Seen(n + 1))
+        Assert.Equal("", MdlMain.MamePath(0, 1))
+        Assert.Null(f.PctMame1.Image)
         Ui.Done(f)
     End Sub
 

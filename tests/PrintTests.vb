@@ -144,6 +144,8 @@ Public Class PrintTests
                   Ui.Press(DialogResult.OK),
                   Ui.Press(DialogResult.No))
         Dim n = Ui.Seen.Count
+        ' As a job on a printer with A3 leaves the list.
+        f.listPaper.Items.Add(PaperKind.A3)
         f.MenuItem12.PerformClick()
         Assert.Contains("表紙は出力されません", Ui.Seen(n + 1))
         Assert.Contains("A3用紙をサポートしていません", Ui.Seen(n + 2))
@@ -157,6 +159,7 @@ Public Class PrintTests
         MdlMain.D_CountStart = 5
         MdlMain.TextData(0, 3) = "説明"
         MdlMain.D_PagePrint = True
+        MdlMain.PhotoTitle(0, 3) = New String("あ"c, 60)
         For layoutNo = 0 To 3
             MdlMain.PageLayout(3) = CShort(layoutNo)
             MdlMain.Mamezu(0, 3) = 1
@@ -169,6 +172,34 @@ Public Class PrintTests
                 Assert.All(ink, Sub(p) Assert.Equal(expected.GetPixel(p.X, p.Y), page.GetPixel(p.X, p.Y)))
             End Using
         Next
+        Ui.Done(f)
+    End Sub
+
+    <Fact>
+    Public Sub UnreadableSketchLeavesItsBoxEmpty()
+        Dim f = Ui.Start()
+        Dim dir = Ui.TempDir()
+        MdlMain.FilePath(0, 1) = Ui.Photo(dir, "a.jpg")
+        MdlMain.Mamezu(0, 1) = 1
+        MdlMain.MamePath(0, 1) = Path.Combine(dir, "b.bmp")
+        File.WriteAllText(MdlMain.MamePath(0, 1), "not a picture")
+        MdlMain.PrtPage = 1
+        MdlMain.LastPrtPage = 1
+        Using page = Draw(Sub(g) Ui.Invoke(f.PrtDocPage, "OnPrintPage", New PrintPageEventArgs(g, Rectangle.Empty, Rectangle.Empty, New PageSettings())))
+            Assert.NotEqual(Color.White.ToArgb(), page.GetPixel(283, 185).ToArgb())
+            Assert.Equal(Color.White.ToArgb(), page.GetPixel(635, 291).ToArgb())
+        End Using
+        Ui.Done(f)
+    End Sub
+
+    <Fact>
+    Public Sub CoverDrawsAOneCharacterTitleAndALongConstructionName()
+        Dim f = Ui.Start()
+        f.txtTitle2.Text = "表"
+        f.TxtKou.Text = New String("工"c, 40)
+        Using page = Draw(Sub(g) Ui.Invoke(f.PrtCoverPage, "OnPrintPage", New PrintPageEventArgs(g, Rectangle.Empty, Rectangle.Empty, New PageSettings())))
+        End Using
+        Assert.Equal("", f.LblText1_0.Text)
         Ui.Done(f)
     End Sub
 

@@ -7,10 +7,13 @@ Public Class SettingsTests
         Ui.Expect(Sub(d)
                       Ui.Find(Of TextBox)(d, "txtD_CoName").Text = "山田建設"
                       Ui.Find(Of RadioButton)(d, "rdbA3").Checked = True
+                      For Each name In {"cmbP_L", "cmbT_L"}
+                          Dim count = Ui.Find(Of ComboBox)(d, name)
+                          count.Text = "-"
+                          Assert.Equal("1", count.Text)
+                      Next
                       Ui.Press("OK")(d)
                   End Sub)
-        ' The program's fonts are not installed here, so OK warns that the fonts changed.
-        If Not FontFamily.Families.Any(Function(x) x.Name = "ＭＳ ゴシック") Then Ui.Expect(Ui.Press(DialogResult.OK))
         f.MenuItem24.PerformClick()
         Ui.AllAnswered()
         Ui.Done(f)
