@@ -1,4 +1,0 @@
-Partial Class FrmSetup
-    Inherits System.Windows.Forms.Form
-
-End Class
