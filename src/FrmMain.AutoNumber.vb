@@ -34,7 +34,7 @@ Partial Public Class FrmMain
         Me.Refresh()        ' メインの再表示
 
         ' ワークページの再表示
-        PageReflesh()
+        PageRefresh()
 
     End Sub
 

@@ -79,11 +79,11 @@ Partial Public Class FrmMain
         Dim strTitle As Short
         Dim TitleFontSize As Short
         Dim lineAry(10) As String
-        Dim TitleStr As Object
-        Dim GetBox As Short
+        Dim TitleStr As String
+        Dim CharIndex As Short
         Dim fontsize As Short
         Dim k As Short
-        Dim general As Short
+        Dim TitleX As Short
         Dim j As Short
 
         ' Pen widths are in page units too, so 0.8 here means a 0.8 mm line.
@@ -116,14 +116,14 @@ Partial Public Class FrmMain
             lineAry(k) = Strings.Left(TitleStr, 1)
             TitleStr = Strings.Right(TitleStr, Len(TitleStr) - 1)
         Next
-        GetBox = 0
+        CharIndex = 0
         ' Spreads the title characters evenly from 64 to 144 mm. For example, 4 characters give a
         ' step of 78 / 3 = 26, drawn at 64, 90, 116 and 142. The loop variable is a Short, so the
         ' step is rounded to whole millimetres. A single character is drawn at 64.
-        For general = 64 + PLMargin To 144 + PLMargin Step (78 / Math.Max(Len(txtTitle2.Text) - 1, 1))
-            e.Graphics.DrawString(lineAry(GetBox), New Font(fntFam, 24), _
-                    Brushes.Black, (general), 60)
-            GetBox = GetBox + 1
+        For TitleX = 64 + PLMargin To 144 + PLMargin Step (78 / Math.Max(Len(txtTitle2.Text) - 1, 1))
+            e.Graphics.DrawString(lineAry(CharIndex), New Font(fntFam, 24), _
+                    Brushes.Black, TitleX, 60)
+            CharIndex = CharIndex + 1
         Next
 
         e.Graphics.DrawString(txtKouNo.Text, New Font(fntFam, 14), _

@@ -462,10 +462,10 @@ Loop2:
         FindCxl = False
         Page = 1
         ChangePage = True
-        Call ImgCash()
+        Call ImgCache()
         Screen.Visible = True
         LayoutChange()
-        PageReflesh()
+        PageRefresh()
         Bar.Panels(0).Text = ""
     End Sub
 

@@ -38,7 +38,7 @@ Partial Public Class FrmMain
     End Sub
 
     ' キャッシュ保持用イメージ
-    Private Sub ImgCash()
+    Private Sub ImgCache()
         ImgExist()
         ' Btn_No is the shared slot index that Imgred reads, so this loop leaves it at 3 when it
         ' ends.
@@ -77,21 +77,21 @@ Partial Public Class FrmMain
         Dim dlg As New FrmTextEdit
         dlg.ShowDialog()
         Me.Refresh()
-        PageReflesh()
+        PageRefresh()
     End Sub
     Private Sub Text2()
         Btn_No = 1
         Dim dlg As New FrmTextEdit
         dlg.ShowDialog()
         Me.Refresh()
-        PageReflesh()
+        PageRefresh()
     End Sub
     Private Sub Text3()
         Btn_No = 2
         Dim dlg As New FrmTextEdit
         dlg.ShowDialog()
         Me.Refresh()
-        PageReflesh()
+        PageRefresh()
     End Sub
 
     Private Sub BtnText1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnText1.Click
@@ -123,8 +123,8 @@ Partial Public Class FrmMain
             If NowLayout <> PageLayout(Page) Then
                 LayoutChange()
             End If
-            ImgCash()
-            PageReflesh()
+            ImgCache()
+            PageRefresh()
         Else
             ' An empty page can be deleted only if it is not the last page.
             If FilePath(0, Page) & FilePath(1, Page) & FilePath(2, Page) & TextData(0, Page) & TextData(1, Page) & TextData(2, Page) = "" And Page <> MaxPage Then
@@ -136,8 +136,8 @@ Partial Public Class FrmMain
                 If NowLayout <> PageLayout(Page) Then
                     LayoutChange()
                 End If
-                ImgCash()
-                PageReflesh()
+                ImgCache()
+                PageRefresh()
             Else
                 ' An empty last page is not deleted, so nothing has changed.
                 Cxl = True
@@ -159,7 +159,7 @@ Partial Public Class FrmMain
 #Region "上書き保存機能"
     Private Sub FileNewSave()
         With SaveFileDialog1
-            .Filter = "専用ﾌｧｲﾙ(*.wpf)|*.wpf|すべてのﾌｧｲﾙ(*.*)|*.*"
+            .Filter = FileFilter
             ' An untitled project suggests the title text as the file name.
             If PathName = "（無題）" Then
                 .FileName = TxtTitle.Text
@@ -370,7 +370,7 @@ Partial Public Class FrmMain
         End If
 
         With OpenFileDialog1
-            .Filter = "専用ﾌｧｲﾙ(*.wpf)|*.wpf|すべてのﾌｧｲﾙ(*.*)|*.*"
+            .Filter = FileFilter
             Select Case .ShowDialog()
                 Case Windows.Forms.DialogResult.Cancel
                     Exit Sub

@@ -506,7 +506,7 @@ Partial Public Class FrmMain
         ' データ参照先が記録されていれば、、、
         If D_Path <> "" Then
 
-            ImgListReflesh()
+            ImgListRefresh()
 
             BtnImage1.Enabled = False
             BtnImage2.Enabled = False

@@ -114,7 +114,7 @@ Partial Public Class FrmMain
         ChangeTag = ""
         Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName
         LayoutChange()
-        PageReflesh()
+        PageRefresh()
     End Sub
     '工事写真帳を開く
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
@@ -445,8 +445,8 @@ Partial Public Class FrmMain
                 Me.Refresh()
                 ChangePage = True
                 LayoutChange()
-                ImgCash()
-                PageReflesh()
+                ImgCache()
+                PageRefresh()
 
                 Bar.Panels.Item(0).Text = ""
             Case 15             '1ページ戻る
@@ -477,8 +477,8 @@ Partial Public Class FrmMain
                 ChangePage = True
 
                 LayoutChange()
-                ImgCash()
-                PageReflesh()
+                ImgCache()
+                PageRefresh()
 
                 Bar.Panels.Item(0).Text = ""
             Case 18             '最終ページへ

@@ -5,10 +5,10 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Redraws the current page from the per-page arrays and sets every button's state.
-    ''' tmpImg(0..2) must already hold the scaled images for this page, so ImgCash or Imgred has to
+    ''' tmpImg(0..2) must already hold the scaled images for this page, so ImgCache or Imgred has to
     ''' run first.
     ''' </summary>
-    Private Sub PageReflesh()
+    Private Sub PageRefresh()
         Dim i As Short
 
 
@@ -211,7 +211,7 @@ Partial Public Class FrmMain
         ' The trailing "*" in the caption marks unsaved changes, together with ChangeTag.
         Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName & "  *"
 
-        PageReflesh()
+        PageRefresh()
 
     End Sub
 
@@ -376,7 +376,7 @@ Partial Public Class FrmMain
             ChangeTag = "変更"
             Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName & "  *"
 
-            PageReflesh()
+            PageRefresh()
 
         End If
     End Sub
@@ -392,8 +392,8 @@ Partial Public Class FrmMain
         'キャンセルボタンが押されていない場合
         If Cxl = False Then
             'イメージの再キャッシュ
-            ImgCash()
-            PageReflesh()
+            ImgCache()
+            PageRefresh()
 
             ChangeTag = "変更"
             Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName & "  *"
@@ -417,8 +417,8 @@ Partial Public Class FrmMain
         'キャンセルボタンが押されていない場合
         If Cxl = False Then
             'イメージの再キャッシュ
-            ImgCash()
-            PageReflesh()
+            ImgCache()
+            PageRefresh()
 
             ChangeTag = "変更"
             Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName & "  *"
@@ -441,8 +441,8 @@ Partial Public Class FrmMain
         'キャンセルボタンが押されていない場合
         If Cxl = False Then
             'イメージの再キャッシュ
-            ImgCash()
-            PageReflesh()
+            ImgCache()
+            PageRefresh()
 
             ChangeTag = "変更"
             Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName & "  *"
@@ -470,7 +470,7 @@ Partial Public Class FrmMain
 
         Me.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & PathName & "  *"
 
-        PageReflesh()
+        PageRefresh()
 
     End Sub
 
@@ -502,7 +502,7 @@ Partial Public Class FrmMain
 
         Page = 1
         ' Every navigation button is disabled before the refresh, so clicks made while the page
-        ' loads are ignored. PageReflesh enables them again.
+        ' loads are ignored. PageRefresh enables them again.
         Bar.Panels.Item(0).Text = "ページ移動中..."
 
         BtnBack.Enabled = False
@@ -523,8 +523,8 @@ Partial Public Class FrmMain
         'ページ移動中タグ
         ChangePage = True
 
-        ' Images are cached before LayoutChange and PageReflesh because both draw from tmpImg.
-        ImgCash()
+        ' Images are cached before LayoutChange and PageRefresh because both draw from tmpImg.
+        ImgCache()
         Screen.Visible = True
 
         ' The layout is rebuilt only when the two pages use different layouts.
@@ -532,7 +532,7 @@ Partial Public Class FrmMain
             LayoutChange()
         End If
 
-        PageReflesh()
+        PageRefresh()
 
         Bar.Panels.Item(0).Text = ""
 
@@ -568,7 +568,7 @@ Partial Public Class FrmMain
         ChangePage = True
 
 
-        ImgCash()
+        ImgCache()
 
         Screen.Visible = True
 
@@ -577,7 +577,7 @@ Partial Public Class FrmMain
             LayoutChange()
         End If
 
-        PageReflesh()
+        PageRefresh()
 
         Bar.Panels.Item(0).Text = ""
 
@@ -616,7 +616,7 @@ Partial Public Class FrmMain
         'ページ移動中タグ
         ChangePage = True
 
-        ImgCash()
+        ImgCache()
 
         Screen.Visible = True
 
@@ -624,7 +624,7 @@ Partial Public Class FrmMain
         If PageLayout(Page) <> PageLayout(Page - 1) Then
             LayoutChange()
         End If
-        PageReflesh()
+        PageRefresh()
 
         Bar.Panels.Item(0).Text = ""
 
@@ -661,14 +661,14 @@ Partial Public Class FrmMain
 
         ChangePage = True
 
-        ImgCash()
+        ImgCache()
 
         Screen.Visible = True
 
         If PageLayout(tmp) <> PageLayout(MaxPage) Then
             LayoutChange()
         End If
-        PageReflesh()
+        PageRefresh()
 
         Bar.Panels.Item(0).Text = ""
     End Sub
@@ -792,7 +792,7 @@ Partial Public Class FrmMain
         FilePath(btn_No, Page) = PreviewPath
 
         Imgred()
-        PageReflesh()
+        PageRefresh()
 
     End Sub
 

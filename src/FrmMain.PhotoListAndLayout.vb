@@ -66,7 +66,7 @@ Partial Public Class FrmMain
         ' rebuilt twice.
         If RdoImageN.Checked Then
             LstFile.View = View.List
-            ImgListReflesh()
+            ImgListRefresh()
         End If
     End Sub
 
@@ -74,7 +74,7 @@ Partial Public Class FrmMain
         If RdoImageS.Checked Then
             ImgView.ImageSize = New Size(37, 28)
             LstFile.View = View.LargeIcon
-            ImgListReflesh()
+            ImgListRefresh()
         End If
     End Sub
 
@@ -82,7 +82,7 @@ Partial Public Class FrmMain
         If RdoImageM.Checked Then
             ImgView.ImageSize = New Size(75, 56)
             LstFile.View = View.LargeIcon
-            ImgListReflesh()
+            ImgListRefresh()
         End If
     End Sub
 
@@ -90,7 +90,7 @@ Partial Public Class FrmMain
         If RdoImageL.Checked Then
             ImgView.ImageSize = New Size(200, 150)
             LstFile.View = View.LargeIcon
-            ImgListReflesh()
+            ImgListRefresh()
         End If
     End Sub
 
@@ -109,7 +109,7 @@ Partial Public Class FrmMain
 
                 TxtFilePath.Text = FolderBrowserDialog1.SelectedPath
 
-                ImgListReflesh()
+                ImgListRefresh()
 
                 ' The refreshed list has no selection, so the buttons and the first five context
                 ' menu items stay off until a file is selected.
@@ -131,18 +131,18 @@ Partial Public Class FrmMain
         End Try
 
     End Sub
-    Private Sub ImgListReflesh()
+    Private Sub ImgListRefresh()
 
-        Dim Mdb As String
-        Dim MJI As Short
+        Dim Ext As String
+        Dim FileCount As Short
         Dim sourceBMP As Bitmap
         Dim destBMP As Bitmap
-        Dim LstFile22 As System.Windows.Forms.ListViewItem
+        Dim Item As System.Windows.Forms.ListViewItem
 
         LstFile.Clear()
         ImgView.Images.Clear()
 
-        Dim FileSystemInfo1 As New System.IO.DirectoryInfo(TxtFilePath.Text & "\")
+        Dim Folder As New System.IO.DirectoryInfo(TxtFilePath.Text & "\")
 
         Cursor.Current = Cursors.WaitCursor
         ' Disabled while listing, because DoEvents would otherwise let these controls start
@@ -156,30 +156,30 @@ Partial Public Class FrmMain
         Try
             ' The first pass only counts matching files so the progress text can show a total; the
             ' list is then cleared and refilled in a second pass that builds thumbnails.
-            For Each FileSystemInfo2 As System.IO.FileInfo In FileSystemInfo1.GetFiles()
+            For Each PhotoFile As System.IO.FileInfo In Folder.GetFiles()
                 ' Only the last four characters are compared, so "jpeg" stands for the
                 ' five-character ".jpeg" extension.
-                Mdb = VB.Right(FileSystemInfo2.Name, 4).ToLower
-                If Mdb = ".jpg" Or Mdb = "jpeg" Or Mdb = ".bmp" Or Mdb = ".gif" Or Mdb = ".ico" Then
-                    LstFile22 = New ListViewItem(FileSystemInfo2.Name, LstFile.Items.Count)
-                    LstFile.Items.Add(LstFile22)
+                Ext = VB.Right(PhotoFile.Name, 4).ToLower
+                If Ext = ".jpg" Or Ext = "jpeg" Or Ext = ".bmp" Or Ext = ".gif" Or Ext = ".ico" Then
+                    Item = New ListViewItem(PhotoFile.Name, LstFile.Items.Count)
+                    LstFile.Items.Add(Item)
                 End If
             Next
-            MJI = LstFile.Items.Count
+            FileCount = LstFile.Items.Count
             LstFile.Items.Clear()
-            For Each FileSystemInfo2 As System.IO.FileInfo In FileSystemInfo1.GetFiles()
-                Mdb = VB.Right(FileSystemInfo2.Name, 4).ToLower
-                If Mdb = ".jpg" Or Mdb = "jpeg" Or Mdb = ".bmp" Or Mdb = ".gif" Or Mdb = ".ico" Then
+            For Each PhotoFile As System.IO.FileInfo In Folder.GetFiles()
+                Ext = VB.Right(PhotoFile.Name, 4).ToLower
+                If Ext = ".jpg" Or Ext = "jpeg" Or Ext = ".bmp" Or Ext = ".gif" Or Ext = ".ico" Then
                     ' The image index is the item's position, which lines up with ImgView only
                     ' because one thumbnail is added per item, in the same order.
-                    LstFile22 = New ListViewItem(FileSystemInfo2.Name, LstFile.Items.Count)
-                    LstFile.Items.Add(LstFile22)
+                    Item = New ListViewItem(PhotoFile.Name, LstFile.Items.Count)
+                    LstFile.Items.Add(Item)
                     ' In list view no thumbnails are built, which makes the listing much faster.
                     If RdoImageN.Checked = False Then
                         ' A file that does not load as a picture gets a blank thumbnail, so the
                         ' listing goes on and the later items keep their own thumbnails.
                         Try
-                            sourceBMP = New Bitmap(TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & FileSystemInfo2.Name)
+                            sourceBMP = New Bitmap(TxtFilePath.Text & System.IO.Path.DirectorySeparatorChar & PhotoFile.Name)
                         Catch ex As ArgumentException
                             sourceBMP = New Bitmap(200, 150)
                         End Try
@@ -191,7 +191,7 @@ Partial Public Class FrmMain
                         ImgView.Images.Add(destBMP)
                         sourceBMP.Dispose()
                         ' For example, 3 of 12 files done shows "25% ( 3 / 12 )".
-                        Bar.Panels(0).Text = "一覧作成中．．．   " & VB.Int(LstFile.Items.Count / MJI * 100) & "%　( " & LstFile.Items.Count & " / " & MJI & " )　　【ESC】キーで中断できます。"
+                        Bar.Panels(0).Text = "一覧作成中．．．   " & VB.Int(LstFile.Items.Count / FileCount * 100) & "%　( " & LstFile.Items.Count & " / " & FileCount & " )　　【ESC】キーで中断できます。"
                     End If
                     ' DoEvents lets the Esc key press run and set Cxl, which is checked right
                     ' after, so listing stops only between files.
@@ -219,7 +219,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub FrmMain_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Chr(27) is Esc; this only asks ImgListReflesh to stop after its current file.
+        ' Chr(27) is Esc; this only asks ImgListRefresh to stop after its current file.
         If eventArgs.KeyChar = Chr(27) Then Cxl = True
     End Sub
 
@@ -227,7 +227,7 @@ Partial Public Class FrmMain
         LayoutMenu()
     End Sub
     Private Sub LayoutMenu()
-        Dim Str As String
+        Dim Answer As MsgBoxResult
         Dim Cnt As Short
         Dim Lp As Short
 
@@ -242,15 +242,13 @@ Partial Public Class FrmMain
             ' Layout 0 is the only three-photo layout, so leaving it drops slot 2; on page 50 that
             ' slot can only be cleared.
             If NowLayout = 0 And Not PageLayout(Page) = 0 And Not FilePath(2, Page) = "" And Page = 50 Then
-                ' Style 49 is OK/Cancel with a warning icon; the result is 1 for OK and 2 for
-                ' Cancel.
-                Str = MsgBox("イメージ３に読み込み済みの写真データもしくはテキストデータがあります。" & vbCr & vbCr & "イメージ３の消去してもよろしいですか？", 49, "レイアウト変更確認")
-                If Str = 2 Then
+                Answer = MsgBox("イメージ３に読み込み済みの写真データもしくはテキストデータがあります。" & vbCr & vbCr & "イメージ３の消去してもよろしいですか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Exclamation, "レイアウト変更確認")
+                If Answer = MsgBoxResult.Cancel Then
                     ' Putting the old layout back makes the check below see no change, so nothing
                     ' is redrawn.
                     PageLayout(Page) = NowLayout
                     Exit Sub
-                ElseIf Str = 1 Then
+                ElseIf Answer = MsgBoxResult.Ok Then
                     FilePath(2, Page) = ""
                     TextData(2, Page) = ""
                     PhotoTitle(2, Page) = ""
@@ -261,12 +259,11 @@ Partial Public Class FrmMain
                 End If
             End If
             If (NowLayout = 0 And Not PageLayout(Page) = 0 And Not FilePath(2, Page) = "") Or (NowLayout = 0 And Not PageLayout(Page) = 0 And Not TextData(2, Page) = "") Or (NowLayout = 0 And Not PageLayout(Page) = 0 And Not PhotoTitle(2, Page) = "") Then
-                ' Style 51 is Yes/No/Cancel; the result is 6 for Yes, 7 for No and 2 for Cancel.
-                Str = MsgBox("イメージ３に読み込み済みの写真データもしくはテキストデータがあります。" & vbCr & vbCr & "イメージ３の情報を次ページのイメージ１へ挿入しますか？" & vbCr & "（いいえを選択した場合、イメージ３の情報は消去されます）", 51, "レイアウト変更確認")
-                If Str = 2 Then
+                Answer = MsgBox("イメージ３に読み込み済みの写真データもしくはテキストデータがあります。" & vbCr & vbCr & "イメージ３の情報を次ページのイメージ１へ挿入しますか？" & vbCr & "（いいえを選択した場合、イメージ３の情報は消去されます）", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Exclamation, "レイアウト変更確認")
+                If Answer = MsgBoxResult.Cancel Then
                     PageLayout(Page) = NowLayout
                     Exit Sub
-                ElseIf Str = 6 Then
+                ElseIf Answer = MsgBoxResult.Yes Then
                     Dim No2 As String = FilePath(2, 50) & TextData(2, 50) & PhotoTitle(2, 50)
                     Dim No1 As String = FilePath(1, 50) & TextData(1, 50) & PhotoTitle(1, 50)
 
@@ -274,7 +271,7 @@ Partial Public Class FrmMain
                     ' insert.
                     If Not No2 = "" Or (Not PageLayout(50) = 0 And Not No1 = "") Then
 
-                        If Not MsgBox("50ページ目最後のイメージにデータが存在する為、イメージを挿入すると50ページ目最後のイメージが消去されます。" & vbCr & vbCr & "50ページ目最後のイメージを消去して挿入を続けてもよろしいですか？", 33, "イメージ挿入確認") = 1 Then
+                        If Not MsgBox("50ページ目最後のイメージにデータが存在する為、イメージを挿入すると50ページ目最後のイメージが消去されます。" & vbCr & vbCr & "50ページ目最後のイメージを消去して挿入を続けてもよろしいですか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "イメージ挿入確認") = MsgBoxResult.Ok Then
                             PageLayout(Page) = NowLayout
                             Exit Sub
                         End If
@@ -298,7 +295,7 @@ Partial Public Class FrmMain
 
                     Imgins()
 
-                ElseIf Str = 7 Then
+                ElseIf Answer = MsgBoxResult.No Then
                     FilePath(2, Page) = ""
                     TextData(2, Page) = ""
                     PhotoTitle(2, Page) = ""
@@ -316,8 +313,8 @@ Partial Public Class FrmMain
             Screen.Visible = True
             ' Controls are moved to the new layout before the page is redrawn.
             LayoutChange()
-            ImgCash()
-            PageReflesh()
+            ImgCache()
+            PageRefresh()
         End If
 
     End Sub

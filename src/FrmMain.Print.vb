@@ -262,7 +262,7 @@ Partial Public Class FrmMain
             Dim Controller As Printing.PrintController = PrtDocPage.PrintController
             PrtPreviewDoc.ShowDialog()
             PrtDocPage.PrintController = Controller
-            ImgCash()
+            ImgCache()
         End If
 
     End Sub
@@ -315,7 +315,7 @@ Partial Public Class FrmMain
             End If
             PrtCoverPage.PrintController = Controller
 
-            ImgCash()
+            ImgCache()
         End If
 
 
@@ -466,7 +466,7 @@ Partial Public Class FrmMain
 
         Next
 
-        ImgCash()
+        ImgCache()
 
     End Sub
 #End Region
@@ -597,7 +597,7 @@ Partial Public Class FrmMain
             MaxPage = MaxPage + 1
         End If
 
-        PageReflesh()
+        PageRefresh()
 
     End Sub
 

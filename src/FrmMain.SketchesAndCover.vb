@@ -441,11 +441,11 @@ Partial Public Class FrmMain
         MamePath(Btn_No, Page) = PreviewPath
 
         MameImgred()
-        PageReflesh()
+        PageRefresh()
     End Sub
 
     ' 全イメージの読み込み
-    Private Sub MameImgCash()
+    Private Sub MameImgCache()
         ImgExist()
 
         ' Btn_No itself is the loop variable because MameImgred reads the shared Btn_No. After the

@@ -22,9 +22,9 @@ Public Class FrmPageDel
         Dim N, i, j As Short
 
         If RdbCrear.Checked = True Then
-            ' Only a Yes answer (6) goes on; any other answer leaves the page and ChangeTag
+            ' Only a Yes answer goes on; any other answer leaves the page and ChangeTag
             ' untouched.
-            If MsgBox("一度消去を実行すると元に戻せません" & Chr(13) & Chr(13) & "実行してもよろしいですか？", 20 + 32, "確認") <> 6 Then
+            If MsgBox("一度消去を実行すると元に戻せません" & Chr(13) & Chr(13) & "実行してもよろしいですか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation, "確認") <> MsgBoxResult.Yes Then
                 Exit Sub
             End If
             ' Clearing keeps PageLayout and FileSize and the page count, while delete and insert
@@ -46,7 +46,7 @@ Public Class FrmPageDel
 
         ElseIf RdbDel.Checked = True Then
 
-            If MsgBox("一度削除を実行すると元に戻せません" & Chr(13) & Chr(13) & "実行してもよろしいですか？", 20 + 32, "確認") <> 6 Then
+            If MsgBox("一度削除を実行すると元に戻せません" & Chr(13) & Chr(13) & "実行してもよろしいですか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation, "確認") <> MsgBoxResult.Yes Then
                 Exit Sub
             End If
             For i = 0 To 2
@@ -116,7 +116,7 @@ Public Class FrmPageDel
         ElseIf RdbIns.Checked = True Then
 
             If MaxPage = 50 Then
-                If MsgBox("作成済みのページが最大数に達している為、ページを挿入すると５０ページ目のデータが消去されます。" & Chr(13) & Chr(13) & "５０ページ目を消去してページを挿入してもよろしいですか？", 1 + 32, "ページ挿入確認") <> 1 Then
+                If MsgBox("作成済みのページが最大数に達している為、ページを挿入すると５０ページ目のデータが消去されます。" & Chr(13) & Chr(13) & "５０ページ目を消去してページを挿入してもよろしいですか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "ページ挿入確認") <> MsgBoxResult.Ok Then
                     Exit Sub
                 Else
                     ' Dropping the count to 49 lets the shift below overwrite page 50, so no index

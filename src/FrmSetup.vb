@@ -193,8 +193,6 @@ Partial Public Class FrmSetup
     End Sub
 
     Private Sub btnFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFolder.Click
-        Dim Pp As String
-
         ' Only existing folders can be chosen.
         FolderBrowserDialog1.ShowNewFolderButton = False
 
@@ -213,8 +211,7 @@ Partial Public Class FrmSetup
             Cursor.Current = Cursors.Default
             GroupBox1.Enabled = True
             Cxl = False
-            Pp = ""
-            txtD_path.Text = Pp
+            txtD_path.Text = ""
         End Try
 
     End Sub
@@ -603,7 +600,7 @@ Partial Public Class FrmSetup
     ''' </summary>
     Private Sub cmbP_L_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbP_L.TextChanged
         If Not IsNumeric(cmbP_L.Text) Then
-            cmbP_L.Text = CStr(1)
+            cmbP_L.Text = "1"
         End If
         If CDbl(cmbP_L.Text) < 0 Then
             cmbP_L.Text = 0
@@ -615,7 +612,7 @@ Partial Public Class FrmSetup
 
     Private Sub cmbT_L_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbT_L.TextChanged
         If Not IsNumeric(cmbT_L.Text) Then
-            cmbT_L.Text = CStr(1)
+            cmbT_L.Text = "1"
         End If
         If CDbl(cmbT_L.Text) < 0 Then
             cmbT_L.Text = 0
