@@ -31,6 +31,7 @@ Partial Public Class FrmMain
         Dim NewF As New FrmAutoNum
 
         NewF.ShowDialog()
+        NewF.Dispose()
         Me.Refresh()        ' メインの再表示
 
         ' ワークページの再表示

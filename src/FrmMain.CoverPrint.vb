@@ -31,6 +31,7 @@ Partial Public Class FrmMain
                             Else
                                 Dim dialog As New PhotoOpenEr()
                                 dialog.ShowDialog()
+                                dialog.Dispose()
                                 Me.Refresh()
                             End If
                         End If
@@ -41,6 +42,7 @@ Partial Public Class FrmMain
                         Else
                             Dim dialog As New PhotoOpenEr()
                             dialog.ShowDialog()
+                            dialog.Dispose()
                             Me.Refresh()
                         End If
                     End If

@@ -76,6 +76,7 @@ Partial Public Class FrmMain
         Btn_No = 0
         Dim dlg As New FrmTextEdit
         dlg.ShowDialog()
+        dlg.Dispose()
         Me.Refresh()
         PageRefresh()
     End Sub
@@ -83,6 +84,7 @@ Partial Public Class FrmMain
         Btn_No = 1
         Dim dlg As New FrmTextEdit
         dlg.ShowDialog()
+        dlg.Dispose()
         Me.Refresh()
         PageRefresh()
     End Sub
@@ -90,6 +92,7 @@ Partial Public Class FrmMain
         Btn_No = 2
         Dim dlg As New FrmTextEdit
         dlg.ShowDialog()
+        dlg.Dispose()
         Me.Refresh()
         PageRefresh()
     End Sub
@@ -117,6 +120,7 @@ Partial Public Class FrmMain
         If FilePath(0, Page) & FilePath(1, Page) & FilePath(2, Page) & TextData(0, Page) & TextData(1, Page) & TextData(2, Page) <> "" Then
             Dim dlg As New FrmPageDel
             dlg.ShowDialog()
+            dlg.Dispose()
             Me.Refresh()
             Screen.Visible = True
             ChangePage = True
@@ -130,6 +134,7 @@ Partial Public Class FrmMain
             If FilePath(0, Page) & FilePath(1, Page) & FilePath(2, Page) & TextData(0, Page) & TextData(1, Page) & TextData(2, Page) = "" And Page <> MaxPage Then
                 Dim dlg As New FrmPageDel
                 dlg.ShowDialog()
+                dlg.Dispose()
                 Me.Refresh()
                 Screen.Visible = True
                 ChangePage = True

@@ -540,6 +540,7 @@ Partial Public Class FrmMain
         Dim frm As New FrmAboutStart
         ' The splash dialog is modal, so RegCon and the file load wait until it is closed.
         frm.ShowDialog()
+        frm.Dispose()
         ' レジストリから直前の終了位置に表示
         RegCon()
         Me.Refresh()

@@ -534,6 +534,7 @@ On Error GoTo OverDay_Limit
             ' RegComp is checked again after the dialog. Any other value ends the process with
             ' End, which skips the form's closing events.
             pass.ShowDialog()
+            pass.Dispose()
             If RegComp = "405-1005186" Or RegComp = "186-86-1005-405" Then Exit Sub
             End
         Else
@@ -543,6 +544,7 @@ On Error GoTo OverDay_Limit
             Select Case result
                 Case MsgBoxResult.Yes
                     pass.ShowDialog()
+                    pass.Dispose()
                 Case MsgBoxResult.No
                     Exit Sub
             End Select

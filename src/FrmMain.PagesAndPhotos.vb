@@ -188,6 +188,7 @@ Partial Public Class FrmMain
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
+        Frmpv.Dispose()
     End Sub
 
     Private Sub PhotoOpen()
@@ -271,6 +272,7 @@ Partial Public Class FrmMain
 
         Dim FrmPrint As New FrmPrint()
         FrmPrint.ShowDialog()
+        FrmPrint.Dispose()
         Me.Refresh()
 
         'キャンセルボタンが押されていない場合
@@ -290,6 +292,7 @@ Partial Public Class FrmMain
         'フォームを表示
         Dim FrmDialog As New FrmSetup()
         FrmDialog.ShowDialog()
+        FrmDialog.Dispose()
 
         'TxtCoNameが空白なら
         If TxtCoName.Text = "" Then
@@ -320,6 +323,7 @@ Partial Public Class FrmMain
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
+        Frmpv.Dispose()
     End Sub
 
     Private Sub PctPhoto1_DoubleClick(ByVal sender As Object, _
@@ -330,6 +334,7 @@ Partial Public Class FrmMain
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
+        Frmpv.Dispose()
     End Sub
 
     Private Sub BtnView2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnView2.Click
@@ -337,6 +342,7 @@ Partial Public Class FrmMain
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
+        Frmpv.Dispose()
     End Sub
 
     Private Sub PctPhoto2_DoubleClick(ByVal sender As Object, _
@@ -346,6 +352,7 @@ Partial Public Class FrmMain
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
+        Frmpv.Dispose()
     End Sub
 
     Private Sub BtnView3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnView3.Click
@@ -353,6 +360,7 @@ Partial Public Class FrmMain
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
+        Frmpv.Dispose()
     End Sub
 
     Private Sub PctPhoto3_DoubleClick(ByVal sender As Object, _
@@ -362,6 +370,7 @@ Partial Public Class FrmMain
 
         Dim Frmpv As New FrmPreview()
         Frmpv.ShowDialog()
+        Frmpv.Dispose()
     End Sub
 
     Private Sub ImageDel()
@@ -387,6 +396,7 @@ Partial Public Class FrmMain
         'フォームを表示
         Dim FrmImgDelDia As New FrmImgDel()
         FrmImgDelDia.ShowDialog()
+        FrmImgDelDia.Dispose()
         Me.Refresh()
 
         'キャンセルボタンが押されていない場合
@@ -412,6 +422,7 @@ Partial Public Class FrmMain
         'フォームを表示
         Dim FrmImgDelDia As New FrmImgDel()
         FrmImgDelDia.ShowDialog()
+        FrmImgDelDia.Dispose()
         Me.Refresh()
 
         'キャンセルボタンが押されていない場合
@@ -436,6 +447,7 @@ Partial Public Class FrmMain
         'フォームを表示
         Dim FrmImgDelDia As New FrmImgDel()
         FrmImgDelDia.ShowDialog()
+        FrmImgDelDia.Dispose()
         Me.Refresh()
 
         'キャンセルボタンが押されていない場合

@@ -237,6 +237,7 @@ Partial Public Class FrmMain
         Dim Frm As New FrmLayout
         ' The close box, like Cancel and Escape, leaves the layout as it was.
         If Frm.ShowDialog() = DialogResult.Cancel Then PageLayout(Page) = NowLayout
+        Frm.Dispose()
         Refresh()
         If Not PageLayout(Page) = NowLayout Then
             ' Layout 0 is the only three-photo layout, so leaving it drops slot 2; on page 50 that

@@ -35,6 +35,7 @@ Partial Public Class FrmMain
                                 + vbCrLf + "今すぐライセンスキーの入力をしますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information)
                 Case MsgBoxResult.Yes
                     Start_Pass.ShowDialog()
+                    Start_Pass.Dispose()
                     ' Rechecks the RegComp variable, not the registry, so the key dialog must set
                     ' RegComp for the program to go on.
                     If RegComp <> "405-1005186" And RegComp <> "186-86-1005-405" Then
@@ -62,6 +63,7 @@ Partial Public Class FrmMain
         Else
             Dim Start_Pass As New FrmPass
             Start_Pass.ShowDialog()
+            Start_Pass.Dispose()
 
         End If
 
@@ -71,6 +73,7 @@ Partial Public Class FrmMain
     Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
         Dim Start_about As New FrmAbout
         Start_about.ShowDialog()
+        Start_about.Dispose()
 
     End Sub
 

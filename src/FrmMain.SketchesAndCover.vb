@@ -513,6 +513,7 @@ Partial Public Class FrmMain
             PreviewPath = MamePath(0, Page)
             Dim Viewer As New FrmPreview
             Viewer.ShowDialog()
+            Viewer.Dispose()
         End If
     End Sub
 
@@ -521,6 +522,7 @@ Partial Public Class FrmMain
             PreviewPath = MamePath(1, Page)
             Dim Viewer As New FrmPreview
             Viewer.ShowDialog()
+            Viewer.Dispose()
         End If
     End Sub
 
@@ -529,6 +531,7 @@ Partial Public Class FrmMain
             PreviewPath = MamePath(2, Page)
             Dim Viewer As New FrmPreview
             Viewer.ShowDialog()
+            Viewer.Dispose()
         End If
     End Sub
 #End Region

@@ -150,7 +150,7 @@ Public Class PhotoOpenEr
         End Try
 
         Try
-            For Each path As String In index.GetFiles(PhotoName)
+            For Each path As String In index.GetFiles("^" & System.Text.RegularExpressions.Regex.Escape(PhotoName) & "$")
                 PathListBox.Items.Add(path)
             Next path
         Catch ex As Exception
@@ -220,6 +220,7 @@ Public Class PhotoOpenEr
 
             Dim PhotoOpenEr2 As New PhotoOpenEr2
             PhotoOpenEr2.ShowDialog()
+            PhotoOpenEr2.Dispose()
             Me.Refresh()
 
             ' PhotoOpenEr2 leaves Cxl False when the user chose a file, so this dialog closes. A

@@ -125,6 +125,9 @@ Public Class AlbumTests
         Dim moved = Path.Combine(root, "移動", "写真")
         Directory.CreateDirectory(Path.GetDirectoryName(moved))
         Directory.Move(img, moved)
+        ' Walked first, a file whose name holds the photo's name must not be taken for it.
+        Directory.CreateDirectory(Path.Combine(moved, "他"))
+        File.Copy(Path.Combine(moved, "p1.jpg"), Path.Combine(moved, "他", "ap1.jpg"))
         f.MenuItem5.PerformClick()
 
         Ui.Expect(Ui.ChooseFile(album),

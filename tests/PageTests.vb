@@ -83,7 +83,9 @@ Public Class PageTests
         f.BtnNext.PerformClick()
         Ui.Expect(Layout("RdoLay1"))
         f.BtnLayout.PerformClick()
+        Dim dialog As Form = Nothing
         Ui.Expect(Sub(d)
+                      dialog = d
                       Ui.Find(Of TextBox)(d, "txtMae").Text = "No."
                       Ui.Find(Of TextBox)(d, "txtAto").Text = "-"
                       Ui.Press("OK")(d)
@@ -94,6 +96,7 @@ Public Class PageTests
         Dim titles = {MdlMain.PhotoTitle(0, 1), MdlMain.PhotoTitle(1, 1), MdlMain.PhotoTitle(2, 1), MdlMain.PhotoTitle(0, 2), MdlMain.PhotoTitle(1, 2), MdlMain.PhotoTitle(2, 2) & ""}
         Assert.Equal({"No.１-", "No.２-", "No.３-", "No.４-", "No.５-", ""}, titles)
         Assert.Equal("No.４-", f.txtPhotoTitle1.Text)
+        Assert.True(dialog.IsDisposed)
         Ui.Done(f)
     End Sub
 

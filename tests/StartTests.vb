@@ -48,8 +48,11 @@ Public Class StartTests
     Public Sub TrialNoticeAndKeyDialogRefuseEmptyAndWrongKeys()
         Assert.Contains("あと 49 回まで起動できます。", Ui.TrialNotice)
         Dim f = Ui.Start()
-        Dim keyAfterWrong As String = Nothing
-        Ui.Expect(Sub(d) Ui.Press("BtnOK")(d),
+        Dim keyAfterWrong As String = Nothing, pass As Form = Nothing
+        Ui.Expect(Sub(d)
+                      pass = d
+                      Ui.Press("BtnOK")(d)
+                  End Sub,
                   Ui.Press(DialogResult.OK),
                   Sub(d)
                       Ui.Find(Of TextBox)(d, "TxtPass").Text = "123-4567890"
@@ -67,6 +70,7 @@ Public Class StartTests
         Assert.Contains("ライセンスキーが違います。", Ui.Seen(n + 3))
         Assert.Equal("", keyAfterWrong)
         Assert.NotEqual("405-1005186", MdlMain.RegComp)
+        Assert.True(pass.IsDisposed)
         Ui.Done(f)
     End Sub
 
